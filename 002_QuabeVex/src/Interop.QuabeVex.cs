@@ -1,4 +1,5 @@
 namespace QuabeVex {
+    using System.Runtime.InteropServices;
     
     
     /// <summary>
@@ -14,6 +15,44 @@ namespace QuabeVex {
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfacesAttribute("QuabeVex._IActiveBCEvents\0\0")]
     public class ActiveBCClass : IActiveBC, ActiveBC, _IActiveBCEvents_Event, _ICustomActiveBC {
+        [DispId(1)] public virtual extern TextStyle TextAlign { get; set; }
+        [DispId(2)] public virtual extern uint BackColor { get; set; }
+        [DispId(3)] public virtual extern uint ForeColor { get; set; }
+        [DispId(4)] public virtual extern ENORIENTATION Orientation { get; set; }
+        [DispId(5)] public virtual extern string BarText { get; set; }
+        [DispId(6)] public virtual extern BarcodeType BarType { get; set; }
+        [DispId(7)] public virtual extern bool CalcCheck { get; set; }
+        [DispId(10)] public virtual extern bool Transparent { get; set; }
+        [DispId(11)] public virtual extern bool ShowCheck { get; set; }
+        [DispId(12)] public virtual extern bool ShowGuard { get; set; }
+        [DispId(13)] public virtual extern bool ShowStSt { get; set; }
+        [DispId(14)] public virtual extern bool ShowText { get; set; }
+        [DispId(15)] public virtual extern bool ShowQuietZone { get; set; }
+        [DispId(16)] public virtual extern uint TextColor { get; set; }
+        [DispId(17)] public virtual extern bool TextBottomTop { get; set; }
+        [DispId(18)] public virtual extern bool TxtEANFull { get; set; }
+        [DispId(19)] public virtual extern TBARALIGN BarAlign { get; set; }
+        [DispId(20)] public virtual extern ENCODE128SET Code128CharSet { get; set; }
+        [DispId(21)] public virtual extern float Wide2NarrowRatio { get; set; }
+        [DispId(22)] public virtual extern bool NonPrintingToTxt { get; set; }
+        [DispId(23)] public virtual extern int JPEGQuality { get; set; }
+        [DispId(24)] public virtual extern bool IsBarTextOk { get; }
+        [DispId(25)] public virtual extern bool IsBarSizeOk { get; }
+        [DispId(26)] public virtual extern int MinBarcodeWidth { get; }
+        [DispId(27)] public virtual extern int BarWidthReduction { get; set; }
+        [DispId(-514)] public virtual extern bool Enabled { get; set; }
+        [DispId(-512)] public virtual extern stdole.IFontDisp Font { get; set; }
+        public virtual extern event _IActiveBCEvents_LButtonDownEventHandler LButtonDown;
+        public virtual extern event _IActiveBCEvents_LButtonUpEventHandler LButtonUp;
+        public virtual extern event _IActiveBCEvents_AfterDrawEventHandler AfterDraw;
+        public virtual extern event _IActiveBCEvents_ChangeSizeEventHandler ChangeSize;
+        public virtual extern event _IActiveBCEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event _IActiveBCEvents_LButtonDblClkEventHandler LButtonDblClk;
+        public virtual extern event _IActiveBCEvents_RButtonDblClkEventHandler RButtonDblClk;
+        public virtual extern event _IActiveBCEvents_RButtonDownEventHandler RButtonDown;
+        public virtual extern event _IActiveBCEvents_RButtonUpEventHandler RButtonUp;
+        public virtual extern event _IActiveBCEvents_ClickEventHandler Click;
+        public virtual extern event _IActiveBCEvents_DblClickEventHandler DblClick;
         /// <summary>
         /// Every member here is supplied by COM interop at runtime. Its DispId and signature must
         /// match the same member in IActiveBC, because calls on the class are routed through that
@@ -197,6 +236,34 @@ namespace QuabeVex {
     [System.Runtime.InteropServices.ComImport()]
     public interface IActiveBC {
         
+        [DispId(1)] TextStyle TextAlign { get; set; }
+        [DispId(2)] uint BackColor { get; set; }
+        [DispId(3)] uint ForeColor { get; set; }
+        [DispId(4)] ENORIENTATION Orientation { get; set; }
+        [DispId(5)] string BarText { get; set; }
+        [DispId(6)] BarcodeType BarType { get; set; }
+        [DispId(7)] bool CalcCheck { get; set; }
+        [DispId(10)] bool Transparent { get; set; }
+        [DispId(11)] bool ShowCheck { get; set; }
+        [DispId(12)] bool ShowGuard { get; set; }
+        [DispId(13)] bool ShowStSt { get; set; }
+        [DispId(14)] bool ShowText { get; set; }
+        [DispId(15)] bool ShowQuietZone { get; set; }
+        [DispId(16)] uint TextColor { get; set; }
+        [DispId(17)] bool TextBottomTop { get; set; }
+        [DispId(18)] bool TxtEANFull { get; set; }
+        [DispId(19)] TBARALIGN BarAlign { get; set; }
+        [DispId(20)] ENCODE128SET Code128CharSet { get; set; }
+        [DispId(21)] float Wide2NarrowRatio { get; set; }
+        [DispId(22)] bool NonPrintingToTxt { get; set; }
+        [DispId(23)] int JPEGQuality { get; set; }
+        [DispId(24)] bool IsBarTextOk { get; }
+        [DispId(25)] bool IsBarSizeOk { get; }
+        [DispId(26)] int MinBarcodeWidth { get; }
+        [DispId(27)] int BarWidthReduction { get; set; }
+        [DispId(-514)] bool Enabled { get; set; }
+        [DispId(-512)] stdole.IFontDisp Font { get; set; }
+        
         [System.Runtime.InteropServices.DispIdAttribute(30)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         void BeginPrint([System.Runtime.InteropServices.In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string name);
@@ -360,50 +427,57 @@ namespace QuabeVex {
     /// because handlers receive that method's arguments. ComVisible(false) keeps these delegates
     /// out of anything exported to COM.
     /// </summary>
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Reflection.DefaultMemberAttribute("Invoke")]
     public delegate void _IActiveBCEvents_LButtonDownEventHandler(int nFlags, int x, int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _IActiveBCEvents_LButtonUpEventHandler(int nFlags, int x, int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _IActiveBCEvents_AfterDrawEventHandler();
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _IActiveBCEvents_ChangeSizeEventHandler();
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _IActiveBCEvents_MouseMoveEventHandler(int nFlags, int x, int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _IActiveBCEvents_LButtonDblClkEventHandler(int nFlags, int x, int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _IActiveBCEvents_RButtonDblClkEventHandler(int nFlags, int x, int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _IActiveBCEvents_RButtonDownEventHandler(int nFlags, int x, int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _IActiveBCEvents_RButtonUpEventHandler(int nFlags, int x, int y);
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _IActiveBCEvents_ClickEventHandler();
     
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _IActiveBCEvents_DblClickEventHandler();
+
+    [ComImport, Guid("C26D9CA7-6747-11D5-AD4B-C01857C10000"), CoClass(typeof(ActiveBCClass))]
+    public interface ActiveBC : IActiveBC, _IActiveBCEvents_Event { }
+
+    [ComVisible(false)]
+    public interface _IActiveBCEvents_Event {
+        event _IActiveBCEvents_LButtonDownEventHandler LButtonDown;
+        event _IActiveBCEvents_LButtonUpEventHandler LButtonUp;
+        event _IActiveBCEvents_AfterDrawEventHandler AfterDraw;
+        event _IActiveBCEvents_ChangeSizeEventHandler ChangeSize;
+        event _IActiveBCEvents_MouseMoveEventHandler MouseMove;
+        event _IActiveBCEvents_LButtonDblClkEventHandler LButtonDblClk;
+        event _IActiveBCEvents_RButtonDblClkEventHandler RButtonDblClk;
+        event _IActiveBCEvents_RButtonDownEventHandler RButtonDown;
+        event _IActiveBCEvents_RButtonUpEventHandler RButtonUp;
+        event _IActiveBCEvents_ClickEventHandler Click;
+        event _IActiveBCEvents_DblClickEventHandler DblClick;
+    }
+
     
     /// <summary>
     /// This interface is bound only through its IUnknown vtable and has no DispIds, so each

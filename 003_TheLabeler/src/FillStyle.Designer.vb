@@ -1,4 +1,4 @@
-Partial Class FillStyle
+Partial Class FillStylePicker
     Inherits System.Windows.Forms.UserControl
 
     'UserControl overrides dispose to clean up the component list.

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The UserControl base and the combo box and preview panel are declared in FillStyle.Designer.vb.
 ''' </summary>
-Public Class FillStyle
+Public Class FillStylePicker
 
     Public Sub New()
         MyBase.New()

@@ -503,9 +503,9 @@ Public Class Template
 
         If .ObjType = ObjectTypes.mdText Then
           If curTemplate.TempWidth > newTemplate.TempWidth Then
-            .FontSize = .FontSize * (newTemplate.TempWidth - curTemplate.TempWidth)
+            .FontSize = .FontSize * (newTemplate.TempWidth / curTemplate.TempWidth)
           ElseIf curTemplate.TempWidth < newTemplate.TempWidth Then
-            .FontSize = .FontSize * (newTemplate.TempWidth - curTemplate.TempWidth)
+            .FontSize = .FontSize * (newTemplate.TempWidth / curTemplate.TempWidth)
           End If
         End If
 
@@ -1829,6 +1829,8 @@ Public Class Template
 
     If bIsPreview Then bIsPreview = False
 
+    If Not Labeler.Isregistered Then PrintWaterMark(g)
+
     ' After the last page, every counter shows its Start value again.
     If Not e.HasMorePages Then
       SetCounterText(0, True)
@@ -1962,6 +1964,8 @@ Public Class Template
     Next
 
     If bIsPreview Then bIsPreview = False
+
+    If Not Labeler.Isregistered Then PrintWaterMark(g)
 
     If Not e.HasMorePages Then
       SetCounterText(0, True)

@@ -156,7 +156,7 @@ Public Class ToolPicker
         ToolHelpText("Pie Tool: Left-click and drag to draw pie.")
     End Sub
 
-    Private Sub bPointer_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub bPointer_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles bPointer.MouseEnter
         ToolHelpText("Select Tool: Left-click an object for editing.")
     End Sub
 
@@ -188,5 +188,7 @@ Public Class ToolPicker
     End Sub
 
     Private Sub ToolPicker_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The palette sits in the main window, whose status bar shows the hints.
+        fMain = TryCast(Me.ParentForm, fMain)
     End Sub
 End Class

@@ -201,6 +201,44 @@ Public Class fPrint
 
     End Sub
 
+    ''' <summary>
+    ''' Lists the installed printers, choosing the saved one, the first print direction, and the
+    ''' adjustments saved by PrintProperties.
+    ''' </summary>
+    Private Sub fPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim sSaved As String = GetSetting(Application.ProductName, "PrintSettings", "PrinterName", "")
+        For Each sName As String In Printing.PrinterSettings.InstalledPrinters
+            ComboBox1.Items.Add(sName)
+            If sName = sSaved Then ComboBox1.Text = sName
+        Next
+        If ComboBox1.Text = "" Then ComboBox1.Text = New Printing.PrinterSettings().PrinterName
+        cboPosition.SelectedIndex = 0
+        txtAdjLeft.Text = GetSetting(Application.ProductName, "PrintSettings", "LeftAdj", "0")
+        txtAdjTop.Text = GetSetting(Application.ProductName, "PrintSettings", "TopAdj", "0")
+    End Sub
+
+    ''' <summary>
+    ''' A click on a label of the sheet map switches whether it prints and redraws it. The first
+    ''' entries of the map are the ones drawn and printed.
+    ''' </summary>
+    Private Sub pnlPic_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlPic.MouseDown
+        For i As Integer = 0 To LabelOptions.Count - 1
+            Dim lbl As LabelsToPrint = CType(LabelOptions(i), LabelsToPrint)
+            If e.X >= lbl.X AndAlso e.X <= lbl.X + nWidth AndAlso e.Y >= lbl.Y AndAlso e.Y <= lbl.Y + nHeight Then
+                lbl.Print = Not lbl.Print
+                LabelOptions(i) = lbl
+                Dim gr As Graphics = Me.pnlPic.CreateGraphics
+                If lbl.Print Then
+                    gr.FillRectangle(Brushes.Green, lbl.X, lbl.Y, nWidth, nHeight)
+                Else
+                    gr.FillRectangle(Brushes.Red, lbl.X, lbl.Y, nWidth, nHeight)
+                End If
+                gr.DrawRectangle(Pens.Black, lbl.X, lbl.Y, nWidth, nHeight)
+                Exit Sub
+            End If
+        Next
+    End Sub
+
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         If TabControl1.SelectedIndex = 1 Then
             ' The preview is redrawn each time this tab is selected.

@@ -324,7 +324,7 @@ Partial Class frmBarCode
         Me.axBarcode.ContainingControl = Me
         Me.axBarcode.Location = New System.Drawing.Point(16, 72)
         Me.axBarcode.Name = "axBarcode"
-        Me.axBarcode.OcxState = CType(resources.GetObject("axBarcode.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.axBarcode.OcxState = CType(resources.GetObject("axBarcode.OcxState"), AxQuabeVex.AxActiveBC.State)
         Me.axBarcode.Size = New System.Drawing.Size(264, 120)
         Me.axBarcode.TabIndex = 2
         '
