@@ -186,6 +186,18 @@ Public Class Labeler
         End Get
     End Property
 
+    ''' <summary>
+    ''' Hands a URL or a document to the desktop. Mono's Process.Start no longer does that on Linux,
+    ''' so there it goes to xdg-open, the desktop's opener.
+    ''' </summary>
+    Public Shared Sub OpenOnDesktop(ByVal sTarget As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & sTarget & """")
+        Else
+            Process.Start(sTarget)
+        End If
+    End Sub
+
     Private Shared Sub InitActiveLock()
     End Sub
 

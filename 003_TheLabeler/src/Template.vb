@@ -1927,7 +1927,7 @@ Public Class Template
             lblPrint = New LabelsToPrint
             lblPrint.Print = True
           Else
-            lblPrint = CType(fLab.LabelsPrint.Item((nPrintIndex - 1)), LabelsToPrint)
+            lblPrint = CType(fLab.LabelsPrint.Item((col - 1) * nCols + row - 1), LabelsToPrint)
           End If
 
           If lblPrint.Print Then

@@ -22,11 +22,11 @@ Public Class fLinks
     Private Sub lnkCan_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkCan.LinkClicked
         ' The shell opens this URL in the default browser; the user picks the region only by which
         ' link they click.
-        System.Diagnostics.Process.Start("http://www.registration-site.example/cdn/index.php?main_page=login")
+        Labeler.OpenOnDesktop("http://www.registration-site.example/cdn/index.php?main_page=login")
 
     End Sub
 
     Private Sub lnkUSA_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkUSA.LinkClicked
-        System.Diagnostics.Process.Start("http://www.registration-site.example/us/index.php?main_page=login")
+        Labeler.OpenOnDesktop("http://www.registration-site.example/us/index.php?main_page=login")
     End Sub
 End Class

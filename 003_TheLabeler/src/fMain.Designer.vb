@@ -550,7 +550,7 @@ Partial Class fMain
         'fMain
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.ClientSize = New System.Drawing.Size(800, 567)
+        Me.ClientSize = New System.Drawing.Size(800, 740)
         Me.Controls.Add(Me.ToolPicker1)
         Me.Controls.Add(Me._fMain_Toolbars_Dock_Area_Left)
         Me.Controls.Add(Me._fMain_Toolbars_Dock_Area_Right)
@@ -561,7 +561,6 @@ Partial Class fMain
         Me.Name = "fMain"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "The Labeler"
-        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.utmMain, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.cboFontName, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.cboFontSize, System.ComponentModel.ISupportInitialize).EndInit()

@@ -186,7 +186,7 @@ Public Class fMain
                     If Labeler.UserGuidePath = "" Then
                         ShowError("The user guide is not installed.")
                     Else
-                        Process.Start(Labeler.UserGuidePath)
+                        Labeler.OpenOnDesktop(Labeler.UserGuidePath)
                     End If
                 Case Else
                     If ActiveLabel() IsNot Nothing Then ProcessLabelTool(ActiveLabel(), sKey)
@@ -267,6 +267,7 @@ Public Class fMain
         fLab.nTemplateOrientation = nOrientation
         If fLab.Text = "Label" Then fLab.Text = oTem.Name & " " & oTem.Number
         fLab.Template1.LoadTemplate(oTem)
+        fLab.WindowState = FormWindowState.Maximized
         fLab.Show()
         fLab.FitLabel()
     End Sub
@@ -286,7 +287,7 @@ Public Class fMain
             Return Nothing
         End If
         fLab.LabelSavePath = sPath
-        fLab.LabelSaveName = IO.Path.GetFileNameWithoutExtension(sPath)
+        fLab.LabelSaveName = IO.Path.GetFileNameWithoutExtension(sPath.Replace("\", "/"))
         fLab.Text = fLab.LabelSaveName
         ShowLabel(fLab, oTem, CInt(sInfo.Substring(0, 1)))
         Return fLab
@@ -409,8 +410,11 @@ Public Class fMain
                 nPrintDirection = fPreview.PrintDirection
                 fPreview.PrintPreviewControl1.InvalidatePreview()
             Case "Print"
+                ' Mono's preview leaves its preview controller on the document, so name the printing one.
+                Dim doc As PrintDocument = fPreview.PrintPreviewControl1.Document
+                doc.PrintController = New StandardPrintController
                 bIsPreview = False
-                fPreview.PrintPreviewControl1.Document.Print()
+                doc.Print()
                 bIsPreview = True
         End Select
     End Sub

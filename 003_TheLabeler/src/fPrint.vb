@@ -227,15 +227,21 @@ Public Class fPrint
             If e.X >= lbl.X AndAlso e.X <= lbl.X + nWidth AndAlso e.Y >= lbl.Y AndAlso e.Y <= lbl.Y + nHeight Then
                 lbl.Print = Not lbl.Print
                 LabelOptions(i) = lbl
-                Dim gr As Graphics = Me.pnlPic.CreateGraphics
-                If lbl.Print Then
-                    gr.FillRectangle(Brushes.Green, lbl.X, lbl.Y, nWidth, nHeight)
-                Else
-                    gr.FillRectangle(Brushes.Red, lbl.X, lbl.Y, nWidth, nHeight)
-                End If
-                gr.DrawRectangle(Pens.Black, lbl.X, lbl.Y, nWidth, nHeight)
+                pnlPic.Invalidate()
                 Exit Sub
             End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the sheet map drawn, green to print and red to skip (the panel's own painting wipes
+    ''' what ShowPreview drew). Drawn last to first, so the first entries show.
+    ''' </summary>
+    Private Sub pnlPic_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles pnlPic.Paint
+        For i As Integer = LabelOptions.Count - 1 To 0 Step -1
+            Dim lbl As LabelsToPrint = CType(LabelOptions(i), LabelsToPrint)
+            e.Graphics.FillRectangle(If(lbl.Print, Brushes.Green, Brushes.Red), lbl.X, lbl.Y, nWidth, nHeight)
+            e.Graphics.DrawRectangle(Pens.Black, lbl.X, lbl.Y, nWidth, nHeight)
         Next
     End Sub
 

@@ -23,7 +23,7 @@ namespace BTIS.MetaDraw
     public Color LineColor = Color.Black, FillColor = Color.White, BackColor = Color.White, TextColor = Color.Black, ShadowColor = Color.Gray;
     public float LineWidth, FontSize = 12;
     public LineStyle LS;
-    public FillStyle FS = FillStyle.mdTransparent;
+    public FillStyle FS = FillStyle.mdFilled;
     public BackStyle BS;
     public TextStyle TS;
     public TextHAlign HA;

@@ -83,6 +83,7 @@ namespace Infragistics.Win.UltraWinToolbars
         {
             i.Enabled = sp.Enabled;
             i.Available = sp.Visible;
+            if (i.Tag is ToolStripSeparator sep) sep.Available = sp.Visible;
             i.ToolTipText = sp.ToolTipText;
             if (i is ToolStripControlHost)
             {
@@ -329,8 +330,10 @@ namespace Infragistics.Win.UltraWinToolbars
                 var r = Tools.Exists(i.Key) ? Tools[i.Key] : i;
                 if (r != i) i.root = r;
                 r.mgr = this;
-                if (i.InstanceProps.IsFirstInGroup && items.Count > 0) items.Add(new ToolStripSeparator());
+                var sep = i.InstanceProps.IsFirstInGroup && items.Count > 0 ? new ToolStripSeparator() : null;
+                if (sep != null) items.Add(sep);
                 var it = r.Create(menu, i);
+                it.Tag = sep; // the separator shows and hides with its tool
                 if (!menu && s > 0) it.Margin = new Padding(s / 2, 1, s - s / 2, 2);
                 items.Add(it);
                 r.views.Add(it);
