@@ -277,6 +277,17 @@ Public Class LabelTests
         canvas.ObjMove(ObjMove.mdLast)
         Assert.Equal(Date.Now.ToString("yyyy-MM-dd"), canvas.Text)
         Assert.Equal("yyyy-MM-dd", canvas.ObjTags("DateFormat"))
+        Dim oldFormat As String = Nothing
+        WhenShown(Of fDate)(Sub(dlg)
+                                oldFormat = dlg.cboFormat.Text
+                                dlg.cboFormat.Text = "dd/MM/yyyy"
+                                dlg.btnInsert.PerformClick()
+                            End Sub)
+        Mouse(canvas, "OnMouseUp", at.X + 2, at.Y + 2, MouseButtons.Right)
+        Assert.True(f.utmMain.Tools("DatePropsRC").SharedProps.Visible)
+        Run("DatePropsRC")
+        Assert.Equal("yyyy-MM-dd", oldFormat)
+        Assert.Equal(Date.Now.ToString("dd/MM/yyyy"), canvas.Text)
     End Sub
 
     <Fact>
