@@ -13,6 +13,8 @@ Public Module TestSupport
     ''' </summary>
     Public Function StartMain() As fMain
         log4net.Config.XmlConfigurator.Configure(New IO.FileInfo("TheLabeler.Exe.Config"))
+        ' Labeler.Main makes the Labels folder before it shows the main window.
+        IO.Directory.CreateDirectory(Application.StartupPath & "\Labels")
         Dim f As New fMain
         Dim app As New Labeler
         GetType(Labeler).GetField("mMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(app, f)
