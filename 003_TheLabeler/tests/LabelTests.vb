@@ -140,6 +140,14 @@ Public Class LabelTests
     End Sub
 
     <Fact>
+    Public Sub ListedFontSizeTypedIntoTheTextToolbarSizesTheText()
+        Dim canvas As MetaDraw = NewLabel(f).Template1.Label
+        AddText(canvas, "Hello")
+        TypeOver(f.cboFontSize, "20")
+        Assert.Equal(20.0!, canvas.FontSize)
+    End Sub
+
+    <Fact>
     Public Sub EditToolsCopyPasteDeleteUndoRedoAndArrowKeys()
         Dim canvas As MetaDraw = NewLabel(f).Template1.Label
         DrawRectangle(canvas, 20, 20)

@@ -89,6 +89,19 @@ Public Module TestSupport
         Next
     End Sub
 
+    ''' <summary>
+    ''' Types over the text in a combo box's edit box (Mono keeps it in textbox_ctrl) as the keyboard
+    ''' does: a key press, then the character in place of the selection.
+    ''' </summary>
+    Public Sub TypeOver(ByVal cbo As ComboBox, ByVal text As String)
+        Dim tb As TextBox = GetType(ComboBox).GetField("textbox_ctrl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(cbo)
+        tb.SelectAll()
+        For Each ch As Char In text
+            TypeText(tb, ch)
+            tb.SelectedText = ch
+        Next
+    End Sub
+
     Public Sub PressKey(ByVal c As Control, ByVal key As Keys)
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, _
             New Object() {New KeyEventArgs(key)})

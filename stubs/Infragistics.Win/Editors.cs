@@ -80,11 +80,12 @@ namespace Infragistics.Win.UltraWinEditors
             ValueChanged?.Invoke(this, e);
         }
 
-        // Typed text is a new value too; text that just follows the selection was reported above.
+        // Typed text is a new value too, also when it matches an item that is not selected; text that
+        // just follows the selection was reported above.
         protected override void OnTextChanged(EventArgs e)
         {
             base.OnTextChanged(e);
-            if (init == 0 && (SelectedIndex < 0 || GetItemText(SelectedItem) != Text)) ValueChanged?.Invoke(this, e);
+            if (init == 0 && (base.SelectedIndex < 0 || GetItemText(SelectedItem) != Text)) ValueChanged?.Invoke(this, e);
         }
     }
 
