@@ -19,7 +19,7 @@ Public Class fFillStyles
     ''' Hatch drawn for patterns 2 to 7, in the order of the pattern list.
     ''' </summary>
     Private ReadOnly hatches() As HatchStyle = {HatchStyle.Horizontal, HatchStyle.Vertical, _
-        HatchStyle.ForwardDiagonal, HatchStyle.BackwardDiagonal, HatchStyle.Cross, HatchStyle.DiagonalCross}
+        HatchStyle.BackwardDiagonal, HatchStyle.ForwardDiagonal, HatchStyle.Cross, HatchStyle.DiagonalCross}
 
     Public Sub New()
         MyBase.New()

@@ -129,10 +129,6 @@ Public Class LabelTests
         Assert.Equal(TextVAlign.mdAlignBottom, canvas.TextVAlign)
         Assert.Equal(20.0!, canvas.FontSize)
         Assert.Equal("Courier New", canvas.FontName)
-        ' Ctrl+V appends the clipboard's text to the selected text.
-        Clipboard.SetText(" world")
-        PressKey(canvas, Keys.V Or Keys.Control)
-        Assert.Equal("Hello world", canvas.Text)
         ' Text formats leave a shape alone.
         DrawRectangle(canvas, 20, 200)
         Check("Italic", True)
@@ -145,6 +141,23 @@ Public Class LabelTests
         AddText(canvas, "Hello")
         TypeOver(f.cboFontSize, "20")
         Assert.Equal(20.0!, canvas.FontSize)
+    End Sub
+
+    <Fact>
+    Public Sub TextFromAnotherProgramPastesAfterAnObjectCopy()
+        Dim canvas As MetaDraw = NewLabel(f).Template1.Label
+        DrawRectangle(canvas, 20, 200)
+        Run("Copy")
+        ' Ctrl+V appends another program's text to the selected text. xclip stays to serve the
+        ' clipboard, answering every format with its text.
+        Using p As Process = Process.Start(New ProcessStartInfo("xclip", "-selection clipboard") With {.UseShellExecute = False, .RedirectStandardInput = True})
+            p.StandardInput.Write("hi")
+            p.StandardInput.Close()
+            p.WaitForExit()
+        End Using
+        AddText(canvas, "Say ")
+        PressKey(canvas, Keys.V Or Keys.Control)
+        Assert.Equal("Say hi", canvas.Text)
     End Sub
 
     <Fact>
@@ -247,6 +260,55 @@ Public Class LabelTests
         Assert.Equal(1, canvas.ObjShadow)
         Assert.Equal(-5, canvas.ObjShadowOfsX)
         Assert.Equal(-5, canvas.ObjShadowOfsY)
+    End Sub
+
+    <Fact>
+    Public Sub PatternIsDrawnInTheDialogsForeColourOnItsBackColour()
+        Dim canvas As MetaDraw = NewLabel(f).Template1.Label
+        DrawRectangle(canvas, 20, 20)
+        WhenShown(Of fFillStyles)(Sub(dlg)
+                                      dlg.FillStylePicker1.cboFillStyle.SelectedIndex = 2
+                                      dlg.picForeColour.Color = Color.Red
+                                      dlg.picBackColour.Color = Color.Lime
+                                      dlg.CheckBox1.Checked = True
+                                      dlg.btnOK.PerformClick()
+                                  End Sub)
+        Run("FillStyle")
+        Dim rc As Rectangle = canvas.ObjGetBounds(CoordType.mdClientArea)
+        Dim nFore, nBack As Integer
+        Using bmp As New Bitmap(canvas.Width, canvas.Height)
+            canvas.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
+            For y As Integer = rc.Top + 4 To rc.Bottom - 4
+                Dim c As Integer = bmp.GetPixel(rc.X + rc.Width \ 2, y).ToArgb
+                If c = Color.Red.ToArgb Then nFore += 1
+                If c = Color.Lime.ToArgb Then nBack += 1
+            Next
+        End Using
+        ' Horizontal lines in the fore colour, the back colour between them.
+        Assert.InRange(nFore, 1, nBack - 1)
+    End Sub
+
+    <Fact>
+    Public Sub OneDragIsOneUndoStep()
+        Dim canvas As MetaDraw = NewLabel(f).Template1.Label
+        DrawRectangle(canvas, 20, 20)
+        Dim rc As Rectangle = canvas.ObjGetBounds(CoordType.mdLogical)
+        Drag(canvas, 40, 40, 200, 120)
+        Assert.NotEqual(rc, canvas.ObjGetBounds(CoordType.mdLogical))
+        Run("Undo")
+        Assert.Equal(rc, canvas.ObjGetBounds(CoordType.mdLogical))
+    End Sub
+
+    <Fact>
+    Public Sub DraggedTextTakesTheSizeOfTheDrag()
+        Dim canvas As MetaDraw = NewLabel(f).Template1.Label
+        AddText(canvas, "Clicked")
+        Dim nClicked As Single = canvas.FontSize
+        Run("Text")
+        Drag(canvas, 20, 20, 60, 120)
+        TypeText(canvas, "Dragged")
+        PressKey(canvas, Keys.Enter)
+        Assert.True(canvas.FontSize > nClicked)
     End Sub
 
     <Fact>

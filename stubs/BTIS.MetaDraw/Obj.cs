@@ -175,10 +175,12 @@ namespace BTIS.MetaDraw
       {
         if (T != OT.mdLine && T != OT.mdPicture)
         {
-          if (BS == BackStyle.mdOpaque && (text || FS != FillStyle.mdFilled)) using (var b = new SolidBrush(BackColor)) g.FillPath(b, p);
+          // Unless filled, the colours swap roles: the back shows FillColor and a pattern's lines BackColor.
+          if (BS == BackStyle.mdOpaque && (text || FS != FillStyle.mdFilled))
+            using (var b = new SolidBrush(FS == FillStyle.mdFilled ? BackColor : FillColor)) g.FillPath(b, p);
           if (!text && FS == FillStyle.mdFilled) using (var b = new SolidBrush(FillColor)) g.FillPath(b, p);
           if (FS >= FillStyle.mdHorizontalLine && (!text || BS == BackStyle.mdOpaque))
-            using (var b = new HatchBrush(hatches[FS - FillStyle.mdHorizontalLine], FillColor, Color.Transparent)) g.FillPath(b, p);
+            using (var b = new HatchBrush(hatches[FS - FillStyle.mdHorizontalLine], BackColor, Color.Transparent)) g.FillPath(b, p);
         }
         if (T == OT.mdPicture && Pic != null) g.DrawImage(Pic, new RectangleF(PointF.Empty, Local));
         if (text) using (var gp = Glyphs(lpi)) using (var b = new SolidBrush(TextColor)) g.FillPath(b, gp);
