@@ -1469,8 +1469,8 @@ Public Class Template
   End Sub
 
   ''' <summary>
-  ''' A counter is a text object that shows its Start value and carries the Start, End, Increment,
-  ''' Prefix and Suffix tags that SetCounterText reads.
+  ''' A counter is a text object that shows its Prefix, Start value and Suffix and carries the Start,
+  ''' End, Increment, Prefix and Suffix tags that SetCounterText reads.
   ''' </summary>
   Public Sub ProcessAddCounter(ByVal bIsNew As Boolean)
 
@@ -1480,6 +1480,8 @@ Public Class Template
       counter.StartValue = Me.Label.ObjTags("Start")
       counter.EndValue = Me.Label.ObjTags("End")
       counter.Increment = Me.Label.ObjTags("Increment")
+      counter.txtPrefix.Text = Me.Label.ObjTags("Prefix")
+      counter.txtSuffix.Text = Me.Label.ObjTags("Suffix")
       counter.btnInsert.Text = "Update"
     End If
 
@@ -1497,7 +1499,7 @@ Public Class Template
             .TextStyle = TextStyle.mdGeneral
             .AddObject(ObjectTypes.mdText)
           End If
-          .Text = counter.numStart.Value
+          .Text = counter.txtPrefix.Text & counter.numStart.Value & counter.txtSuffix.Text
           .ObjTags("Counter") = True
           .ObjTags("Start") = counter.numStart.Value
           .ObjTags("End") = counter.numEnd.Value
@@ -2032,7 +2034,7 @@ Public Class Template
   ''' Updates every object tagged Counter, walking from the last object back to the first. Text is
   ''' Start + Increment * nCnt; for example Start 1, Increment 5 and nCnt 3 give 16. Returns True if
   ''' at least one counter was updated. Returns False when there is no counter, or as soon as one
-  ''' counter has run past its End.
+  ''' counter has run past its End. The number stands between the counter's Prefix and Suffix.
   ''' </summary>
   Private Function SetCounterText(ByVal nCnt As Integer, ByVal bReset As Boolean) As Boolean
     Dim objCur As ObjHandle
@@ -2058,14 +2060,14 @@ Public Class Template
             Return False
           End If
           If bReset Then
-            .Text = .ObjTags("Start")
+            .Text = .ObjTags("Prefix") & .ObjTags("Start") & .ObjTags("Suffix")
           Else
             'nCnt = 0 is used to reset the counters to the start value
             If nCnt = 1 Then
               ' Gives the same result as the general formula below with nCnt = 1.
-              .Text = .ObjTags("Start") + .ObjTags("Increment")
+              .Text = .ObjTags("Prefix") & (.ObjTags("Start") + .ObjTags("Increment")) & .ObjTags("Suffix")
             Else
-              .Text = .ObjTags("Start") + (.ObjTags("Increment") * nCnt)
+              .Text = .ObjTags("Prefix") & (.ObjTags("Start") + (.ObjTags("Increment") * nCnt)) & .ObjTags("Suffix")
             End If
           End If
 

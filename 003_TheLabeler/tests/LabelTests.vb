@@ -317,26 +317,29 @@ Public Class LabelTests
         WhenShown(Of fCounter)(Sub(dlg)
                                    dlg.numStart.Value = 5
                                    dlg.numIncrement.Value = 2
+                                   dlg.txtPrefix.Text = "No. "
                                    dlg.btnInsert.PerformClick()
                                End Sub)
         Run("Counter")
         Assert.True(Find(canvas, ObjectTypes.mdText))
-        Assert.Equal("5", canvas.Text)
+        Assert.Equal("No. 5", canvas.Text)
         Assert.True(canvas.ObjTags("Counter"))
         Assert.Equal(2, CInt(canvas.ObjTags("Increment")))
         Dim at As Rectangle = canvas.ObjGetBounds(CoordType.mdClientArea)
         Mouse(canvas, "OnMouseUp", at.X + 2, at.Y + 2, MouseButtons.Right)
         Assert.True(f.utmMain.Tools("CounterPropsRC").SharedProps.Visible)
         Assert.False(f.utmMain.Tools("DatePropsRC").SharedProps.Visible)
-        Dim oldStart As Object = Nothing
+        Dim oldStart As Object = Nothing, oldPrefix As String = Nothing
         WhenShown(Of fCounter)(Sub(dlg)
                                    oldStart = dlg.numStart.Value
+                                   oldPrefix = dlg.txtPrefix.Text
                                    dlg.numStart.Value = 7
                                    dlg.btnInsert.PerformClick()
                                End Sub)
         Run("CounterPropsRC")
         Assert.Equal(5, CInt(oldStart))
-        Assert.Equal("7", canvas.Text)
+        Assert.Equal("No. ", oldPrefix)
+        Assert.Equal("No. 7", canvas.Text)
         Assert.Equal(1, canvas.ObjCount(ObjHandle.mdBackground))
         WhenShown(Of fDate)(Sub(dlg)
                                 dlg.cboFormat.Text = "yyyy-MM-dd"

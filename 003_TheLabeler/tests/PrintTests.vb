@@ -22,13 +22,16 @@ Public Class PrintTests
     End Sub
 
     ''' <summary>
-    ''' A new label with a counter from 1 by 1 to nEnd, inserted as Insert > Counter does, and Print
-    ''' Setup answered by answer.
+    ''' A new label with a counter from 1 by 1 to nEnd between sPrefix and sSuffix, inserted as
+    ''' Insert > Counter does, and Print Setup answered by answer.
     ''' </summary>
-    Private Sub CountedLabel(ByVal nEnd As Integer, ByVal answer As Action(Of fPrint))
+    Private Sub CountedLabel(ByVal nEnd As Integer, ByVal answer As Action(Of fPrint), _
+                             Optional ByVal sPrefix As String = "", Optional ByVal sSuffix As String = "")
         fLab = NewLabel(f, 2, 5, 3.5, 2)
         WhenShown(Of fCounter)(Sub(dlg)
                                    dlg.numEnd.Value = nEnd
+                                   dlg.txtPrefix.Text = sPrefix
+                                   dlg.txtSuffix.Text = sSuffix
                                    dlg.btnInsert.PerformClick()
                                End Sub)
         f.ProcessTool("Counter")
@@ -73,12 +76,12 @@ Public Class PrintTests
     End Function
 
     ''' <summary>
-    ''' The ink of the first label drawn alone where the template puts it, its counter reading n.
+    ''' The ink of the first label drawn alone where the template puts it, its counter reading sText.
     ''' </summary>
-    Private Function Shows(ByVal n As Integer) As String
+    Private Function Shows(ByVal sText As String) As String
         Dim canvas As MetaDraw = fLab.Template1.Label
         canvas.Current = hCounter
-        canvas.Text = CStr(n)
+        canvas.Text = sText
         canvas.ExportLeft = CInt(fLab.MyTemplate.LeftMargin * 1440)
         canvas.ExportTop = CInt(fLab.MyTemplate.TopMargin * 1440)
         Dim bmp As New Bitmap(850, 1100)
@@ -128,6 +131,16 @@ Public Class PrintTests
         For i As Integer = 3 To 9
             Assert.Equal("", Ink(page2, i \ 5, i Mod 5))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub CounterPrintsItsPrefixAndSuffixAroundEachNumber()
+        CountedLabel(20, Sub(dlg) dlg.btnPrint.PerformClick(), "SN-", "/B")
+        Dim page As Bitmap = PrintPage(1, False)
+        ' After the last page the counter shows its start again.
+        Assert.Equal("SN-1/B", CounterText())
+        Assert.Equal(Shows("SN-1/B"), Ink(page, 0, 0))
+        Assert.Equal(Shows("SN-7/B"), Ink(page, 1, 1))
     End Sub
 
     <Fact>
