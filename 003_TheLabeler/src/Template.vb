@@ -376,9 +376,8 @@ Public Class Template
                         MessageBoxIcon.Error, MessageBoxDefaultButton.Button1) = _
                         Windows.Forms.DialogResult.Retry Then
 
-          ' Retry loads the file again. The value returned by that new attempt is not passed back
-          ' to the caller.
-          LoadTemplate(sLabelFilePath)
+          ' Retry loads the file again and returns what that attempt returns.
+          Return LoadTemplate(sLabelFilePath)
 
         Else
 
@@ -1340,6 +1339,7 @@ Public Class Template
             itemWidth = 0
             itemHeight = 0
           End If
+          img.Dispose()
 
           ' The picture is loaded before AddObject so that the new picture object is created from
           ' it.
@@ -1380,6 +1380,7 @@ Public Class Template
       Me.Label.LoadPicture(sFileName, PictureSource.mdGraphic, PictureType.mdFromControl)
 
       Me.Label.AddObject(ObjectTypes.mdPicture, 0, 0, img.Width, img.Height)
+      img.Dispose()
 
     Catch MetaEx As BTIS.MetaDraw.CMetaDrawException
 
@@ -1424,12 +1425,13 @@ Public Class Template
           imgWidth = bmp.Width
           imgHight = bmp.Height
 
-          If Me.Width > Me.Label.Width / 2 Then
+          If imgWidth > Me.Label.Width / 2 Then
             imgWidth = Me.Label.Width / 2
             imgHight = imgWidth * (bmp.Height / bmp.Width)
           End If
 
           .LoadPicture(bmp, PictureSource.mdGraphic, PictureType.mdFromControl)
+          bmp.Dispose()
 
           If Not bIsNew Then
             leftPoint = .ObjLeft
@@ -1651,11 +1653,11 @@ Public Class Template
 
     End Try
 
-    ' The display name is the file name with the first dot and the three characters after it
-    ' removed. For example, "C:\Labels\Sheet.lbl" becomes "Sheet".
+    ' The display name is the file name without its extension. For example, "C:\Labels\Sheet.lbl"
+    ' becomes "Sheet".
     savePath = sPath.Substring(sPath.LastIndexOf("\") + 1)
 
-    savePath = savePath.Remove(savePath.IndexOf("."), 4)
+    savePath = IO.Path.GetFileNameWithoutExtension(savePath)
 
     fLab.LabelSavePath = sPath
     fLab.LabelSaveName = savePath
@@ -1715,8 +1717,8 @@ Public Class Template
     Dim nPrintIndex As Integer = 1
     Dim nRows As Integer
     Dim nCols As Integer
-    Dim leftEdge As Integer
-    Dim topEdge As Integer
+    Dim leftEdge As Single
+    Dim topEdge As Single
     Dim lblHeightPX As Integer
     Dim indLabelWidth As Integer
     Dim externalClientArea As Rectangle
@@ -1726,8 +1728,8 @@ Public Class Template
 
     Dim lblPrint As LabelsToPrint
 
-    leftEdge = CInt(fLab.sLeftAdj)
-    topEdge = CInt(fLab.sTopAdj)
+    leftEdge = fLab.sLeftAdj
+    topEdge = fLab.sTopAdj
 
     ' nCnt is a field, so counter numbering carries over from one page to the next and restarts
     ' only on page 1.
@@ -1863,8 +1865,8 @@ Public Class Template
     Dim nPrintIndex As Integer = 1
     Dim nRows As Integer
     Dim nCols As Integer
-    Dim leftEdge As Integer
-    Dim topEdge As Integer
+    Dim leftEdge As Single
+    Dim topEdge As Single
     Dim lblHeightPX As Integer
     Dim indLabelWidth As Integer
     Dim externalClientArea As Rectangle
@@ -1879,8 +1881,8 @@ Public Class Template
       bReset = True
     End If
 
-    leftEdge = CInt(fLab.sLeftAdj)
-    topEdge = CInt(fLab.sTopAdj)
+    leftEdge = fLab.sLeftAdj
+    topEdge = fLab.sTopAdj
 
     If fLab.nTemplateOrientation = 0 Then
 
@@ -2052,10 +2054,9 @@ Public Class Template
         If .ObjTags("Counter") <> True Then
         Else              'It's a counter
           'Check the Start and End values before deciding whether to print this object
-          If .ObjTags("End") < (nCnt + 1) Then
-            ' End is compared with the label count nCnt + 1, not with the counter value. With End
-            ' 10, the eleventh label (nCnt 10) blanks this counter and stops the walk, so counters
-            ' not yet visited keep their previous text.
+          If .ObjTags("End") < .ObjTags("Start") + (.ObjTags("Increment") * nCnt) Then
+            ' Past its End the counter is blanked and the walk stops, so counters not yet visited
+            ' keep their previous text.
             .Text = ""
             Return False
           End If

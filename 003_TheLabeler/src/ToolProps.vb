@@ -106,10 +106,9 @@ Public Class ToolProps
             End If
         End With
 
-        ' The pickers restart at White and Black on every load, whatever ObjForeColor and
-        ' ObjBackColor hold.
-        Me.picForeground.Color = System.Drawing.Color.White
-        Me.picBackground.Color = System.Drawing.Color.Black
+        ' The pickers show ObjForeColor and ObjBackColor, White and Black unless set.
+        Me.picForeground.Color = _cForeColor
+        Me.picBackground.Color = _cBackColor
     End Sub
 
 

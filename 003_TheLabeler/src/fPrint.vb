@@ -55,7 +55,7 @@ Public Class fPrint
         Me.Close()
         ' Close only hides a modal form and ShowDialog returns after this handler ends, so nCopies
         ' is still set before PrintProperties reads it.
-        nCopies = CInt(txtNumOfCopies.Text)
+        nCopies = CInt(txtNumOfCopies.Value)
     End Sub
 
     Private Sub btnSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetup.Click
@@ -120,7 +120,7 @@ Public Class fPrint
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
-
+            If gr IsNot Nothing Then gr.Dispose()
         End Try
     End Sub
 
@@ -162,7 +162,8 @@ Public Class fPrint
             ' second column is label 4.
             LabelToPrint.Number = nLabelNumber
             LabelToPrint.Print = bPrint
-            LabelOptions.Add(LabelToPrint)
+            ' Shown again, the map keeps its entries and what was switched in them.
+            If LabelOptions.Count < nLabelNumber Then LabelOptions.Add(LabelToPrint)
             ls = CType(LabelOptions(nLabelNumber - 1), LabelsToPrint)
             ' Green marks a label to print and red one to skip.
             If ls.Print Then
@@ -172,6 +173,7 @@ Public Class fPrint
             End If
 
             gr.FillRectangle(sld, sngL, sngT, sWD, sHT) 'fill the rectangle
+            sld.Dispose()
             gr.DrawRectangle(System.Drawing.Pens.Black, sngL, sngT, sWD, sHT)
             nLabelNumber += 1
             ' Starts at 1 because row 0 was drawn above. A NumDown of 1 or less gives a single
@@ -184,7 +186,7 @@ Public Class fPrint
                 LabelToPrint.Y = sngT
                 LabelToPrint.Number = nLabelNumber
                 LabelToPrint.Print = bPrint
-                LabelOptions.Add(LabelToPrint)
+                If LabelOptions.Count < nLabelNumber Then LabelOptions.Add(LabelToPrint)
                 ls = CType(LabelOptions(nLabelNumber - 1), LabelsToPrint)
                 If ls.Print Then
                     sld = New SolidBrush(Color.Green)
@@ -193,6 +195,7 @@ Public Class fPrint
                 End If
 
                 gr.FillRectangle(sld, sngL, sngT, sWD, sHT) 'fill the rectangle
+                sld.Dispose()
                 gr.DrawRectangle(System.Drawing.Pens.Black, sngL, sngT, sWD, sHT)
                 nLabelNumber += 1
             Next
@@ -218,8 +221,7 @@ Public Class fPrint
     End Sub
 
     ''' <summary>
-    ''' A click on a label of the sheet map switches whether it prints and redraws it. The first
-    ''' entries of the map are the ones drawn and printed.
+    ''' A click on a label of the sheet map switches whether it prints and redraws it.
     ''' </summary>
     Private Sub pnlPic_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlPic.MouseDown
         For i As Integer = 0 To LabelOptions.Count - 1
@@ -235,7 +237,7 @@ Public Class fPrint
 
     ''' <summary>
     ''' Keeps the sheet map drawn, green to print and red to skip (the panel's own painting wipes
-    ''' what ShowPreview drew). Drawn last to first, so the first entries show.
+    ''' what ShowPreview drew).
     ''' </summary>
     Private Sub pnlPic_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles pnlPic.Paint
         For i As Integer = LabelOptions.Count - 1 To 0 Step -1

@@ -54,11 +54,16 @@ Public Class fTemplateCreate
         nedSizeVer.Text = CType(oTem.TempHeight, String)
         nedSpacingHor.Text = CType(oTem.HorLabelJoinMargin, String)
         nedSpacingVer.Text = CType(oTem.VerLabelJoinMargin, String)
+        nShape = oTem.Shape
+        nRoundCorners = oTem.RoundCorners
         bIsLoading = False
         'Add any initialization after the InitializeComponent() call
     End Sub
 #End Region
     Private bIsLoading As Boolean
+    ' The shape and corner rounding of the template being edited; a new one is a rectangle.
+    Private nShape As Integer
+    Private nRoundCorners As Single
     Private bTemplateCreated As Boolean
     Private _newTemplate As FileClasses.Files.Templates
     Private Sub fTemplateCreate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -84,7 +89,8 @@ Public Class fTemplateCreate
         cboShape.Items.Add("Rectangle")
         cboShape.Items.Add("Rounded Rectangle")
         cboShape.Items.Add("Ellipse")
-        cboShape.SelectedIndex = 0
+        cboShape.SelectedIndex = nShape
+        If nShape = 1 Then nedRoundedCorners.Value = nRoundCorners
 
 
         lblError.Visible = False 'hide label
@@ -426,8 +432,9 @@ Public Class fTemplateCreate
         End Try
 
         'Is page width >8.5?
-        If nNumLabelsAcross * nTempWidth + nLeftMargin + nVerticalMargin > 8.5 * gr.DpiX * 0.25 Then
+        If nNumLabelsAcross * nTempWidth + nLeftMargin + nVerticalMargin * (nNumLabelsAcross - 1) > 8.5 * gr.DpiX * 0.25 Then
             lblError.Visible = True
+            gr.Dispose()
             ' Leaving here keeps the warning shown; otherwise the height test below could hide it
             ' again.
             Exit Sub
@@ -436,11 +443,12 @@ Public Class fTemplateCreate
         End If
 
         'Is page height >11?
-        If nNumLabelsDown * nTempHeight + nTopMargin + nHorizontalMargin > 11 * gr.DpiY * 0.25 Then
+        If nNumLabelsDown * nTempHeight + nTopMargin + nHorizontalMargin * (nNumLabelsDown - 1) > 11 * gr.DpiY * 0.25 Then
             lblError.Visible = True
         Else
             lblError.Visible = False
         End If
+        gr.Dispose()
     End Sub
 
     ''' <summary>

@@ -113,8 +113,8 @@ Public Class frmBarCode
         axBarcode.BarType = CType(_barType, QuabeVex.BarcodeType)
         axBarcode.Code128CharSet = CType(_code128Set, QuabeVex.ENCODE128SET)
         axBarcode.BarAlign = CType(_align, QuabeVex.TBARALIGN)
-        axBarcode.ForeColor = _foreColor
-        axBarcode.BackColor = _backColor
+        axBarcode.CtlForeColor = _foreColor
+        axBarcode.CtlBackColor = _backColor
         axBarcode.Transparent = False
         bIsLoading = False
     End Sub
@@ -219,6 +219,7 @@ Public Class frmBarCode
         If bIsLoading Then
             Exit Sub
         End If
+        axBarcode.Transparent = chkTransparent.Checked
         If chkTransparent.Checked = True Then
             axBarcode.CtlBackColor = Color.Transparent
         Else
@@ -276,8 +277,9 @@ Public Class frmBarCode
     End Sub
 
     Private Sub btnFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFont.Click
-        FontDialog1.ShowDialog()
-        axBarcode.Font = FontDialog1.Font
+        If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            axBarcode.Font = FontDialog1.Font
+        End If
     End Sub
 
     Private Sub chkTextTop_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTextTop.CheckedChanged

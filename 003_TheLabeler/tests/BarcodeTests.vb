@@ -47,6 +47,11 @@ Public Class BarcodeTests
             Assert.Equal(n, canvas.ObjCount(ObjHandle.mdBackground))
             Assert.Equal(1, canvas.FindObjectTags("bartext", c.Item1))
             Assert.Equal(ObjectTypes.mdPicture, canvas.ObjType)
+            ' Narrower than half the label, it keeps its own size.
+            Using bmp As New Bitmap("barcode.jpg")
+                Assert.InRange(bmp.Width, 1, canvas.Width \ 2)
+                Assert.Equal(bmp.Size, canvas.ObjGetBounds(CoordType.mdLogical).Size)
+            End Using
             Assert.True(CBool(canvas.ObjTags("Barcode")))
             Assert.Equal(c.Item2, CInt(canvas.ObjTags("bartype")))
             Assert.Equal(0, CInt(canvas.ObjTags("code128set")))

@@ -112,6 +112,17 @@ Public Class LabelTests
     End Sub
 
     <Fact>
+    Public Sub ToolPropsShowsTheColoursItIsGiven()
+        Dim props As New ToolProps With {.ObjForeColor = Color.Red, .ObjBackColor = Color.Blue}
+        Using host As New Form
+            host.Controls.Add(props)
+            host.Show()
+            Assert.Equal(Color.Red.ToArgb, props.GetForeColor.ToArgb)
+            Assert.Equal(Color.Blue.ToArgb, props.GetBackColor.ToArgb)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TypedTextEnablesTheTextToolbarWhichFormatsIt()
         Dim canvas As MetaDraw = NewLabel(f).Template1.Label
         Assert.False(f.utmMain.Tools("Bold").SharedProps.Enabled)
@@ -401,6 +412,21 @@ Public Class LabelTests
         Assert.True(Find(opened, ObjectTypes.mdText))
         Assert.Equal("Saved text", opened.Text)
         Assert.InRange(opened.Width / opened.Height, 2.45, 2.55)
+        ' A file that is back when Retry is pressed opens.
+        fOpen.Close()
+        File.Move(sPath, sPath & ".away")
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim box As Form = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(d) d.Modal)
+                                 If box Is Nothing Then Exit Sub
+                                 tmr.Stop()
+                                 File.Move(sPath & ".away", sPath)
+                                 box.DialogResult = DialogResult.Retry
+                             End Sub
+        tmr.Start()
+        Run("MRU1")
+        Dim fRetried As fLabel = Assert.IsType(Of fLabel)(f.ActiveMdiChild)
+        Assert.Equal(fLab.MyTemplate.Filename, fRetried.MyTemplate.Filename)
     End Sub
 
     Private Function ReadLog() As String
@@ -431,8 +457,8 @@ Public Class LabelTests
     End Sub
 
     <Fact>
-    Public Sub ChangeTemplateScalesTextByTheRatioOfTheWidths()
-        Dim fLab As fLabel = NewLabel(f, 2, 5, 4, 2)
+    Public Sub ChangeTemplateKeepsTheShapeAndScalesTextByTheRatioOfTheWidths()
+        Dim fLab As fLabel = NewLabel(f, 2, 5, 4, 2, 1)
         Dim canvas As MetaDraw = fLab.Template1.Label
         AddText(canvas, "Scale me")
         Dim nSize As Single = canvas.FontSize
@@ -445,6 +471,7 @@ Public Class LabelTests
         Assert.InRange(canvas.Width / canvas.Height, 0.95, 1.05)
         Assert.True(Find(canvas, ObjectTypes.mdText))
         Assert.Equal(nSize / 2, canvas.FontSize)
+        Assert.Equal(1, fLab.MyTemplate.Shape)
     End Sub
 
 End Class

@@ -22,13 +22,15 @@ Public Class PrintTests
     End Sub
 
     ''' <summary>
-    ''' A new label with a counter from 1 by 1 to nEnd between sPrefix and sSuffix, inserted as
+    ''' A new label with a counter from nStart by 1 to nEnd between sPrefix and sSuffix, inserted as
     ''' Insert > Counter does, and Print Setup answered by answer.
     ''' </summary>
     Private Sub CountedLabel(ByVal nEnd As Integer, ByVal answer As Action(Of fPrint), _
-                             Optional ByVal sPrefix As String = "", Optional ByVal sSuffix As String = "")
+                             Optional ByVal sPrefix As String = "", Optional ByVal sSuffix As String = "", _
+                             Optional ByVal nStart As Integer = 1)
         fLab = NewLabel(f, 2, 5, 3.5, 2)
         WhenShown(Of fCounter)(Sub(dlg)
+                                   dlg.numStart.Value = nStart
                                    dlg.numEnd.Value = nEnd
                                    dlg.txtPrefix.Text = sPrefix
                                    dlg.txtSuffix.Text = sSuffix
@@ -61,10 +63,11 @@ Public Class PrintTests
     End Function
 
     ''' <summary>
-    ''' The dark pixels in the corner of label (col, row) where the counter sits; "" when blank.
+    ''' The dark pixels in the corner of label (col, row), dx pixels to its right, where the counter
+    ''' sits; "" when blank.
     ''' </summary>
-    Private Function Ink(ByVal bmp As Bitmap, ByVal col As Integer, ByVal row As Integer) As String
-        Dim x0 As Integer = CInt((fLab.MyTemplate.LeftMargin + col * fLab.MyTemplate.TempWidth) * 100)
+    Private Function Ink(ByVal bmp As Bitmap, ByVal col As Integer, ByVal row As Integer, Optional ByVal dx As Integer = 0) As String
+        Dim x0 As Integer = CInt((fLab.MyTemplate.LeftMargin + col * fLab.MyTemplate.TempWidth) * 100) + dx
         Dim y0 As Integer = CInt((fLab.MyTemplate.TopMargin + row * fLab.MyTemplate.TempHeight) * 100)
         Dim sb As New Text.StringBuilder
         For y As Integer = 0 To 39
@@ -116,6 +119,9 @@ Public Class PrintTests
         Next
         ' The demo watermark of an unregistered copy crosses the top margin, above every label.
         Assert.True(Enumerable.Range(0, 850).Any(Function(x) printed.GetPixel(x, 20).R < 250))
+        ' A left adjustment of a quarter inch moves the labels a quarter inch.
+        fLab.sLeftAdj = 0.25
+        Assert.Equal(Shows(1), Ink(PrintPage(1, False), 0, 0, 25))
     End Sub
 
     <Fact>
@@ -134,13 +140,15 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub CounterPrintsItsPrefixAndSuffixAroundEachNumber()
-        CountedLabel(20, Sub(dlg) dlg.btnPrint.PerformClick(), "SN-", "/B")
+    Public Sub CounterPrintsItsPrefixAndSuffixAroundEachNumberUpToItsEnd()
+        CountedLabel(12, Sub(dlg) dlg.btnPrint.PerformClick(), "SN-", "/B", 5)
         Dim page As Bitmap = PrintPage(1, False)
         ' After the last page the counter shows its start again.
-        Assert.Equal("SN-1/B", CounterText())
-        Assert.Equal(Shows("SN-1/B"), Ink(page, 0, 0))
-        Assert.Equal(Shows("SN-7/B"), Ink(page, 1, 1))
+        Assert.Equal("SN-5/B", CounterText())
+        Assert.Equal(Shows("SN-5/B"), Ink(page, 0, 0))
+        Assert.Equal(Shows("SN-11/B"), Ink(page, 1, 1))
+        Assert.Equal(Shows("SN-12/B"), Ink(page, 1, 2))
+        Assert.Equal("", Ink(page, 1, 3))
     End Sub
 
     <Fact>
@@ -161,7 +169,7 @@ Public Class PrintTests
     <Fact>
     Public Sub PrintSetupListsPrintersKeepsItsAdjustmentsAndItsMapTogglesLabels()
         fLab = NewLabel(f)
-        Dim sPrinter As String = Nothing, bListed As Boolean, drawn As Color, sLeft As String = Nothing
+        Dim sPrinter As String = Nothing, bListed As Boolean, drawn As Color, sLeft As String = Nothing, nEntries As Integer
         WhenShown(Of fPrint)(Sub(dlg)
                                  sPrinter = dlg.ComboBox1.Text
                                  bListed = dlg.ComboBox1.Items.Contains(sPrinter)
@@ -170,6 +178,10 @@ Public Class PrintTests
                                  Application.DoEvents()
                                  Dim second As LabelsToPrint = CType(dlg.PrintArray(1), LabelsToPrint)
                                  Mouse(dlg.pnlPic, "OnMouseDown", CInt(second.X) + 5, CInt(second.Y) + 5)
+                                 ' Shown again, the map keeps one entry a label, and the switch.
+                                 dlg.TabControl1.SelectedIndex = 0
+                                 dlg.TabControl1.SelectedIndex = 1
+                                 nEntries = dlg.PrintArray.Count
                                  Dim bmp As New Bitmap(dlg.pnlPic.Width, dlg.pnlPic.Height)
                                  dlg.pnlPic.DrawToBitmap(bmp, New Rectangle(Point.Empty, bmp.Size))
                                  drawn = bmp.GetPixel(CInt(second.X) + 10, CInt(second.Y) + 10)
@@ -187,6 +199,7 @@ Public Class PrintTests
         Assert.Equal(0.25!, fLab.sLeftAdj)
         Assert.Equal(New PrinterSettings().PrinterName, sPrinter)
         Assert.True(bListed)
+        Assert.Equal(10, nEntries)
         Assert.Equal(Color.Red.ToArgb, drawn.ToArgb)
         Assert.False(CType(fLab.LabelsPrint(1), LabelsToPrint).Print)
         Assert.True(CType(fLab.LabelsPrint(0), LabelsToPrint).Print)
