@@ -41,7 +41,12 @@ Public Class PrintTests
         fLab.Template1.Label.Current = ObjHandle.mdTemplate
         fLab.Template1.Label.ObjMove(ObjMove.mdLast)
         hCounter = fLab.Template1.Label.Current
-        WhenShown(Of fPrint)(answer)
+        WhenShown(Of fPrint)(Sub(dlg)
+                                 ' The labels print where the template puts them, whatever was saved.
+                                 dlg.txtAdjLeft.Text = "0"
+                                 dlg.txtAdjTop.Text = "0"
+                                 answer(dlg)
+                             End Sub)
         f.ProcessTool("PrintSetup")
     End Sub
 
