@@ -415,15 +415,10 @@ Public Class LabelTests
         ' A file that is back when Retry is pressed opens.
         fOpen.Close()
         File.Move(sPath, sPath & ".away")
-        Dim tmr As New Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 Dim box As Form = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(d) d.Modal)
-                                 If box Is Nothing Then Exit Sub
-                                 tmr.Stop()
-                                 File.Move(sPath & ".away", sPath)
-                                 box.DialogResult = DialogResult.Retry
-                             End Sub
-        tmr.Start()
+        WhenShown(Of Form)(Sub(box)
+                               File.Move(sPath & ".away", sPath)
+                               box.DialogResult = DialogResult.Retry
+                           End Sub)
         Run("MRU1")
         Dim fRetried As fLabel = Assert.IsType(Of fLabel)(f.ActiveMdiChild)
         Assert.Equal(fLab.MyTemplate.Filename, fRetried.MyTemplate.Filename)
@@ -441,15 +436,10 @@ Public Class LabelTests
         DrawRectangle(fLab.Template1.Label, 20, 20)
         Assert.True(fLab.IsDirty)
         Dim sAsked As String = Nothing
-        Dim tmr As New Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 Dim box As Form = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(d) d.Modal)
-                                 If box Is Nothing Then Exit Sub
-                                 tmr.Stop()
-                                 sAsked = box.Text
-                                 box.DialogResult = DialogResult.Cancel
-                             End Sub
-        tmr.Start()
+        WhenShown(Of Form)(Sub(box)
+                               sAsked = box.Text
+                               box.DialogResult = DialogResult.Cancel
+                           End Sub)
         fLab.Close()
         Assert.Equal("The Labeler", sAsked)
         Assert.False(fLab.IsDisposed)

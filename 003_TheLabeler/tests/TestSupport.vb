@@ -27,12 +27,13 @@ Public Module TestSupport
     End Function
 
     ''' <summary>
-    ''' Runs answer on the dialog of type T as soon as the call that follows shows it.
+    ''' Runs answer on the modal dialog of type T (Form: any, such as a message box) as soon as the
+    ''' call that follows shows it.
     ''' </summary>
     Public Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T))
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
-                                 Dim dlg As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(d) d.Visible)
+                                 Dim dlg As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(d) d.Modal)
                                  If dlg Is Nothing Then Exit Sub
                                  tmr.Stop()
                                  tmr.Dispose()
