@@ -3,6 +3,6 @@
 # and the Templates and Labels folders are found. MONO_IOMAP=all lets its backslash paths resolve.
 set -e
 cd "$(dirname "$0")"
-dotnet build 003_TheLabeler/src/TheLabeler.vbproj -v q -nologo
-cd 003_TheLabeler/src/bin/Debug/net48
+dotnet build TheLabeler/src/TheLabeler.vbproj -v q -nologo
+cd TheLabeler/src/bin/Debug/net48
 MONO_IOMAP=all exec mono TheLabeler.exe
