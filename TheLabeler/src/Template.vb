@@ -16,7 +16,7 @@ Public Class Template
   ''' <summary>
   ''' Guards the deselect and reselect in Label_Change against running again inside itself.
   ''' </summary>
-  Private bIsBeingAdded As Boolean = False
+  Private bIsReselecting As Boolean = False
   Private bIsEnterPressed As Boolean = False
   ''' <summary>
   ''' Increases with every automatic group, keeping GroupCount tags unique within this control.
@@ -255,7 +255,7 @@ Public Class Template
                               New Rectangle(0, 0, _
                                             newLabelWidth, newLabelHeight))
           Me.Label.ObjTag = "Outline"
-          Me.Label.ObjStatus = 0
+          Me.Label.ObjStatus = ObjStatus.mdNoStatus
 
           Dim pt() As Point
           pt = Me.Label.ObjGetParams(0, 1, CoordType.mdLogical)
@@ -280,7 +280,7 @@ Public Class Template
                               New Rectangle(0, 0, _
                                             newLabelWidth, newLabelHeight))
           Me.Label.ObjTag = "Outline"
-          Me.Label.ObjStatus = 0
+          Me.Label.ObjStatus = ObjStatus.mdNoStatus
         End If
 
         Me.Label.ObjSetBounds(New Rectangle(0, 0, _
@@ -342,7 +342,7 @@ Public Class Template
 
     scrBounds = System.Windows.Forms.Screen.FromControl(Me).Bounds
 
-    Return (CType(scrBounds.Width, Double) / CType(scrBounds.Height, Double))
+    Return scrBounds.Width / scrBounds.Height
 
   End Function
 
@@ -469,15 +469,15 @@ Public Class Template
 
   End Function
 
-  Public Sub ChangeTemplate(ByVal sTem As FileClasses.Files.Templates)
+  Public Sub ChangeTemplate(ByVal oTem As FileClasses.Files.Templates)
 
     If Me.ParentForm Is Nothing Then Exit Sub
 
     ' MyTemplate is assigned after loading and before ResizeToForm, which reads its sizes.
-    Me.LoadTemplate(sTem)
+    Me.LoadTemplate(oTem)
 
     'Assign template to correct label
-    CType(Me.ParentForm, fLabel).MyTemplate = sTem
+    CType(Me.ParentForm, fLabel).MyTemplate = oTem
 
     'Resize the template to the size of the form
     Call ResizeToForm()
@@ -489,16 +489,13 @@ Public Class Template
   Public Sub ResizeObjects(ByVal curTemplate As FileClasses.Files.Templates, _
                            ByVal newTemplate As FileClasses.Files.Templates)
 
-    Dim objCur As ObjHandle
 
     With Me.Label
       .Current = ObjHandle.mdBackground
       .ObjMove(ObjMove.mdLast)
-      objCur = .Current
 
       ' ObjMove past the first object leaves Current below mdFirst, which ends the backward walk.
       Do Until .Current < ObjHandle.mdFirst
-        Dim objBounds As Rectangle = .ObjGetBounds(CoordType.mdLogical)
 
         If .ObjType = ObjectTypes.mdText Then
           If curTemplate.TempWidth > newTemplate.TempWidth Then
@@ -508,7 +505,6 @@ Public Class Template
           End If
         End If
 
-        objCur = .Current
         .ObjMove(ObjMove.mdPrevious)
       Loop
     End With
@@ -615,13 +611,11 @@ Public Class Template
       ' tagged, so the whole label ends up as one group.
       Case "SelectAll"
 
-        Dim oldHandle As ObjHandle
 
         Try
           With Me.Label
             .Current = ObjHandle.mdTemplate
             .ObjMove(ObjMove.mdNextBack)
-            oldHandle = .Current
             Do Until .Current < ObjHandle.mdFirst
               .ObjSelected = True
               If Me.Label.ObjCount(ObjHandle.mdSelection) > 1 Then
@@ -629,7 +623,6 @@ Public Class Template
                 .ObjTags("GroupCount") = "Group" + Me.groupCounter.ToString
                 Me.groupCounter += 1
               End If
-              oldHandle = .Current
               .ObjMove(ObjMove.mdNext)
             Loop
             .Current = ObjHandle.mdSelection
@@ -1307,7 +1300,6 @@ Public Class Template
     Dim itemHeight As Single
     Dim itemWidth As Single
 
-    Dim myRect As New Rectangle
 
     With openImage
       .AddExtension = False
@@ -1420,14 +1412,14 @@ Public Class Template
 
           Dim bmp As New System.Drawing.Bitmap("barcode.jpg")
           Dim imgWidth As Single
-          Dim imgHight As Single
+          Dim imgHeight As Single
 
           imgWidth = bmp.Width
-          imgHight = bmp.Height
+          imgHeight = bmp.Height
 
           If imgWidth > Me.Label.Width / 2 Then
             imgWidth = Me.Label.Width / 2
-            imgHight = imgWidth * (bmp.Height / bmp.Width)
+            imgHeight = imgWidth * (bmp.Height / bmp.Width)
           End If
 
           .LoadPicture(bmp, PictureSource.mdGraphic, PictureType.mdFromControl)
@@ -1443,7 +1435,7 @@ Public Class Template
             .AddObject(ObjectTypes.mdPicture, leftPoint, topPoint, _
                                               rightPoint, bottomPoint)
           Else
-            .AddObject(ObjectTypes.mdPicture, 0, 0, imgWidth, imgHight)
+            .AddObject(ObjectTypes.mdPicture, 0, 0, imgWidth, imgHeight)
           End If
 
           ' These tags let a later edit fill in the dialog again, and let the right-click menu
@@ -1530,13 +1522,13 @@ Public Class Template
   ''' </summary>
   Public Sub ProcessAddDate(ByVal bIsNew As Boolean)
 
-    Dim dtImg As New fDate
+    Dim dateDialog As New fDate
 
     If Not bIsNew Then
-      dtImg.DateFormat = Me.Label.ObjTags("DateFormat")
-      dtImg.DateString = Me.Label.Text
+      dateDialog.DateFormat = Me.Label.ObjTags("DateFormat")
+      dateDialog.DateString = Me.Label.Text
     End If
-    If dtImg.ShowDateTime() Then
+    If dateDialog.ShowDateTime() Then
 
       With Me.Label
         Try
@@ -1549,8 +1541,8 @@ Public Class Template
             .AddObject(ObjectTypes.mdText)
           End If
           .ObjTags("Date") = True
-          .ObjTags("DateFormat") = dtImg.DateFormat
-          .Text = dtImg.DateString
+          .ObjTags("DateFormat") = dateDialog.DateFormat
+          .Text = dateDialog.DateString
         Catch MetaEx As BTIS.MetaDraw.CMetaDrawException
 
           MessageBox.Show("Error occured performing the requested action: " & MetaEx.Message)
@@ -1627,7 +1619,7 @@ Public Class Template
   Private Function SaveLabel(ByVal sPath As String) As Boolean
 
     Dim fLab As fLabel = CType(Me.ParentForm, fLabel)
-    Dim savePath As String
+    Dim saveName As String
 
     Try
       If (CheckForCurrentObject) Then
@@ -1655,12 +1647,12 @@ Public Class Template
 
     ' The display name is the file name without its extension. For example, "C:\Labels\Sheet.lbl"
     ' becomes "Sheet".
-    savePath = sPath.Substring(sPath.LastIndexOf("\") + 1)
+    saveName = sPath.Substring(sPath.LastIndexOf("\") + 1)
 
-    savePath = IO.Path.GetFileNameWithoutExtension(savePath)
+    saveName = IO.Path.GetFileNameWithoutExtension(saveName)
 
     fLab.LabelSavePath = sPath
-    fLab.LabelSaveName = savePath
+    fLab.LabelSaveName = saveName
 
     fLab.MRUList.Add(sPath)
 
@@ -1710,18 +1702,17 @@ Public Class Template
 
     Dim intX As Integer
     Dim intY As Integer
-    Dim nCol As Short = 1
 
     Dim bContinue As Boolean = True
     Dim bReset As Boolean = False
     Dim nPrintIndex As Integer = 1
-    Dim nRows As Integer
-    Dim nCols As Integer
+    Dim nAcross As Integer
+    Dim nDown As Integer
     Dim leftEdge As Single
     Dim topEdge As Single
-    Dim lblHeightPX As Integer
-    Dim indLabelWidth As Integer
-    Dim externalClientArea As Rectangle
+    Dim labelHeight As Integer
+    Dim labelWidth As Integer
+    Dim labelPos As Rectangle
 
     Dim horLabelJoinMargin As Integer
     Dim verLabelJoinMargin As Integer
@@ -1742,26 +1733,26 @@ Public Class Template
     ' left, width with height, and the two join margins.
     If fLab.nTemplateOrientation = 0 Then
 
-      nRows = myTemplate.NumLabelsAcross
-      nCols = myTemplate.NumLabelsDown
+      nAcross = myTemplate.NumLabelsAcross
+      nDown = myTemplate.NumLabelsDown
       ' Margins and sizes are multiplied by 100 to turn them into hundredths of an inch. For
       ' example, a LeftMargin of 0.5 with no adjustment gives 50.
       intX = (myTemplate.LeftMargin + leftEdge) * 100
       intY = (myTemplate.TopMargin + topEdge) * 100
-      indLabelWidth = myTemplate.TempWidth * 100
-      lblHeightPX = myTemplate.TempHeight * 100
+      labelWidth = myTemplate.TempWidth * 100
+      labelHeight = myTemplate.TempHeight * 100
 
       horLabelJoinMargin = myTemplate.HorLabelJoinMargin * 100
       verLabelJoinMargin = myTemplate.VerLabelJoinMargin * 100
 
     Else
 
-      nRows = myTemplate.NumLabelsDown
-      nCols = myTemplate.NumLabelsAcross
+      nAcross = myTemplate.NumLabelsDown
+      nDown = myTemplate.NumLabelsAcross
       intX = (myTemplate.TopMargin + topEdge) * 100
       intY = (myTemplate.LeftMargin + leftEdge) * 100
-      indLabelWidth = myTemplate.TempHeight * 100
-      lblHeightPX = myTemplate.TempWidth * 100
+      labelWidth = myTemplate.TempHeight * 100
+      labelHeight = myTemplate.TempWidth * 100
 
       horLabelJoinMargin = myTemplate.VerLabelJoinMargin * 100
       verLabelJoinMargin = myTemplate.HorLabelJoinMargin * 100
@@ -1769,21 +1760,21 @@ Public Class Template
     End If
 
     ' Only X and Y of the returned rectangle are used. Its size stays zero.
-    externalClientArea = PrinterBounds(e, intX, intY)
+    labelPos = PrinterBounds(e, intX, intY)
 
-    intY = externalClientArea.Top
+    intY = labelPos.Top
 
-    For row As Integer = 1 To nRows
+    For col As Integer = 1 To nAcross
 
-      If row = 1 Then
-        externalClientArea.X = externalClientArea.Left
+      If col = 1 Then
+        labelPos.X = labelPos.Left
       Else
-        externalClientArea.X = externalClientArea.X + (indLabelWidth + verLabelJoinMargin)
+        labelPos.X = labelPos.X + (labelWidth + verLabelJoinMargin)
       End If
 
-      externalClientArea.Y = intY
+      labelPos.Y = intY
 
-      For col As Integer = 1 To nCols
+      For row As Integer = 1 To nDown
         With Me.Label
 
           If bIsPreview Then
@@ -1791,7 +1782,7 @@ Public Class Template
             lblPrint.Print = True
           Else
             ' LabelsPrint is indexed in the same column-by-column order as the loops, counting
-            ' from 0. It must hold at least nRows * nCols entries, and a preview never reads it.
+            ' from 0. It must hold at least nAcross * nDown entries, and a preview never reads it.
             lblPrint = CType(fLab.LabelsPrint.Item((nPrintIndex - 1)), LabelsToPrint)
           End If
 
@@ -1817,14 +1808,14 @@ Public Class Template
 
             ' MetaDraw export positions are in twips, while this layout is in hundredths of an
             ' inch.
-            .ExportLeft = Me.HundredthInchToTwips(externalClientArea.X)
-            .ExportTop = Me.HundredthInchToTwips(externalClientArea.Y)
+            .ExportLeft = Me.HundredthInchToTwips(labelPos.X)
+            .ExportTop = Me.HundredthInchToTwips(labelPos.Y)
             .Current = ObjHandle.mdBackground
             .ExportDC(g)
 
           End If
 
-          externalClientArea.Y = externalClientArea.Y + (lblHeightPX + horLabelJoinMargin)
+          labelPos.Y = labelPos.Y + (labelHeight + horLabelJoinMargin)
           nPrintIndex += 1
 
         End With
@@ -1858,18 +1849,17 @@ Public Class Template
 
     Dim intX As Integer
     Dim intY As Integer
-    Dim nCol As Short = 1
 
     Dim bContinue As Boolean = True
     Dim bReset As Boolean = False
     Dim nPrintIndex As Integer = 1
-    Dim nRows As Integer
-    Dim nCols As Integer
+    Dim nAcross As Integer
+    Dim nDown As Integer
     Dim leftEdge As Single
     Dim topEdge As Single
-    Dim lblHeightPX As Integer
-    Dim indLabelWidth As Integer
-    Dim externalClientArea As Rectangle
+    Dim labelHeight As Integer
+    Dim labelWidth As Integer
+    Dim labelPos As Rectangle
 
     Dim horLabelJoinMargin As Integer
     Dim verLabelJoinMargin As Integer
@@ -1886,52 +1876,52 @@ Public Class Template
 
     If fLab.nTemplateOrientation = 0 Then
 
-      nRows = myTemplate.NumLabelsAcross
-      nCols = myTemplate.NumLabelsDown
+      nAcross = myTemplate.NumLabelsAcross
+      nDown = myTemplate.NumLabelsDown
       intX = (myTemplate.LeftMargin + leftEdge) * 100
       intY = (myTemplate.TopMargin + topEdge) * 100
-      indLabelWidth = myTemplate.TempWidth * 100
-      lblHeightPX = myTemplate.TempHeight * 100
+      labelWidth = myTemplate.TempWidth * 100
+      labelHeight = myTemplate.TempHeight * 100
 
       horLabelJoinMargin = myTemplate.HorLabelJoinMargin * 100
       verLabelJoinMargin = myTemplate.VerLabelJoinMargin * 100
     Else
 
-      nRows = myTemplate.NumLabelsDown
-      nCols = myTemplate.NumLabelsAcross
+      nAcross = myTemplate.NumLabelsDown
+      nDown = myTemplate.NumLabelsAcross
       intX = (myTemplate.TopMargin + topEdge) * 100
       intY = (myTemplate.LeftMargin + leftEdge) * 100
-      indLabelWidth = myTemplate.TempHeight * 100
-      lblHeightPX = myTemplate.TempWidth * 100
+      labelWidth = myTemplate.TempHeight * 100
+      labelHeight = myTemplate.TempWidth * 100
 
       horLabelJoinMargin = myTemplate.VerLabelJoinMargin * 100
       verLabelJoinMargin = myTemplate.HorLabelJoinMargin * 100
 
     End If
 
-    externalClientArea = PrinterBounds(e, intX, intY)
+    labelPos = PrinterBounds(e, intX, intY)
 
     ' Each row begins again at the left edge taken from PrinterBounds.
-    intX = externalClientArea.Left
+    intX = labelPos.Left
 
-    For row As Integer = 1 To nCols
+    For row As Integer = 1 To nDown
 
       If row = 1 Then
-        externalClientArea.X = externalClientArea.Left
+        labelPos.X = labelPos.Left
       Else
-        externalClientArea.Y = externalClientArea.Y + (lblHeightPX + horLabelJoinMargin)
+        labelPos.Y = labelPos.Y + (labelHeight + horLabelJoinMargin)
       End If
 
-      externalClientArea.X = intX
+      labelPos.X = intX
 
-      For col As Integer = 1 To nRows
+      For col As Integer = 1 To nAcross
         With Me.Label
 
           If bIsPreview Then
             lblPrint = New LabelsToPrint
             lblPrint.Print = True
           Else
-            lblPrint = CType(fLab.LabelsPrint.Item((col - 1) * nCols + row - 1), LabelsToPrint)
+            lblPrint = CType(fLab.LabelsPrint.Item((col - 1) * nDown + row - 1), LabelsToPrint)
           End If
 
           If lblPrint.Print Then
@@ -1952,15 +1942,15 @@ Public Class Template
               End If
             End If
 
-            .ExportLeft = Me.HundredthInchToTwips(externalClientArea.X)
-            .ExportTop = Me.HundredthInchToTwips(externalClientArea.Y)
+            .ExportLeft = Me.HundredthInchToTwips(labelPos.X)
+            .ExportTop = Me.HundredthInchToTwips(labelPos.Y)
 
             .Current = ObjHandle.mdBackground
             .ExportDC(g)
 
           End If
 
-          externalClientArea.X = externalClientArea.X + (indLabelWidth + verLabelJoinMargin)
+          labelPos.X = labelPos.X + (labelWidth + verLabelJoinMargin)
           nPrintIndex += 1
 
         End With
@@ -2010,7 +2000,7 @@ Public Class Template
 
     Dim offX As Integer, offY As Integer
     Dim dc As IntPtr
-    Dim instClientArea As Rectangle
+    Dim corner As Rectangle
 
     ' Obtain printer hardware page offsets
     dc = e.Graphics.GetHdc()
@@ -2024,11 +2014,11 @@ Public Class Template
 
     ' For example, an offset of 50 device units at 600 dpi becomes 8 hundredths (8.33 is rounded),
     ' and that amount is subtracted here.
-    instClientArea.X = nLeft
-    instClientArea.Y = nTop
-    instClientArea.Offset(-offX, -offY)
+    corner.X = nLeft
+    corner.Y = nTop
+    corner.Offset(-offX, -offY)
 
-    Return instClientArea
+    Return corner
 
   End Function
 
@@ -2039,17 +2029,14 @@ Public Class Template
   ''' counter has run past its End. The number stands between the counter's Prefix and Suffix.
   ''' </summary>
   Private Function SetCounterText(ByVal nCnt As Integer, ByVal bReset As Boolean) As Boolean
-    Dim objCur As ObjHandle
     Dim bPrintCnt As Boolean = False
-    Dim str As String
 
     With Me.Label
       'Loop through objects and print out the Counter object with the specified label
-      'To reset the counters to the start value, set nCntReset to 0.
+      'To reset the counters to the start value, pass bReset True.
 
       .Current = ObjHandle.mdTemplate
       .ObjMove(ObjMove.mdLast)       'Go to the last object in the template
-      objCur = .Current
       Do Until .Current < ObjHandle.mdFirst
         If .ObjTags("Counter") <> True Then
         Else              'It's a counter
@@ -2063,7 +2050,6 @@ Public Class Template
           If bReset Then
             .Text = .ObjTags("Prefix") & .ObjTags("Start") & .ObjTags("Suffix")
           Else
-            'nCnt = 0 is used to reset the counters to the start value
             If nCnt = 1 Then
               ' Gives the same result as the general formula below with nCnt = 1.
               .Text = .ObjTags("Prefix") & (.ObjTags("Start") + .ObjTags("Increment")) & .ObjTags("Suffix")
@@ -2076,8 +2062,7 @@ Public Class Template
 
         End If
 
-        objCur = .Current
-        .ObjMove(ObjMove.mdPrevious)           ' Go to last object
+        .ObjMove(ObjMove.mdPrevious)           ' Go to the previous object
       Loop
 
       Return bPrintCnt
@@ -2158,16 +2143,16 @@ Public Class Template
 
     If CheckForCurrentObject() Then
 
-      Dim i As Integer
-      Dim ptLogical As Integer
+      Dim offsetY As Integer
+      Dim centreY As Integer
 
       With Me.Label
-        ptLogical = .ClientToLogicY(.ClientHeight(ClientFlags.mdClientThisControl) / 2)
+        centreY = .ClientToLogicY(.ClientHeight(ClientFlags.mdClientThisControl) / 2)
         ' For example, a middle of 500 with top 100 and bottom 300 gives a move of 300.
-        i = ptLogical - ((.ObjTop + .ObjBottom) / 2)
+        offsetY = centreY - ((.ObjTop + .ObjBottom) / 2)
       End With
 
-      Return i
+      Return offsetY
 
     End If
 
@@ -2180,15 +2165,15 @@ Public Class Template
 
     If CheckForCurrentObject() Then
 
-      Dim i As Integer
-      Dim ptLogical As Integer
+      Dim offsetX As Integer
+      Dim centreX As Integer
 
       With Me.Label
-        ptLogical = .ClientToLogicX(.ClientWidth(ClientFlags.mdClientThisControl) / 2)
-        i = ptLogical - ((.ObjLeft + .ObjRight) / 2)
+        centreX = .ClientToLogicX(.ClientWidth(ClientFlags.mdClientThisControl) / 2)
+        offsetX = centreX - ((.ObjLeft + .ObjRight) / 2)
       End With
 
-      Return i
+      Return offsetX
 
     End If
 
@@ -2224,13 +2209,7 @@ Public Class Template
 
     If Me.ParentForm Is Nothing Then Exit Sub
 
-    Dim bEnterPressed As Boolean
-
     Dim fMDI As fMain = Labeler.MainForm
-
-    bEnterPressed = False
-
-    If bEnterPressed Then Exit Sub
 
     ' Only geometry, lock, outline and shape changes mark the label dirty. Changes to font or
     ' colour alone do not.
@@ -2316,11 +2295,11 @@ Public Class Template
           With Me.Label
             ' Deselecting and reselecting raises this event again. The flag stops that nested
             ' event from repeating the toggle.
-            If Not bIsBeingAdded Then
-              bIsBeingAdded = True
+            If Not bIsReselecting Then
+              bIsReselecting = True
               .ObjSelected = False
               .ObjSelected = True
-              bIsBeingAdded = False
+              bIsReselecting = False
             End If
           End With
         End If
@@ -2367,7 +2346,7 @@ Public Class Template
     With Me.Label
       Dim objCur As ObjHandle
 
-      .ObjMove(ObjMove.mdParent)            '  UP TO TOP MDTable UNGROUP GROUPS
+      .ObjMove(ObjMove.mdParent)            '  Up to the parent group.
 
       objCur = .Current                     '  Store parent object handle.
       .ObjOpened = True                     '  Open group.
@@ -2420,7 +2399,7 @@ Public Class Template
     With Me.Label
 
 
-      CType(fMain.cboFontName, Infragistics.Win.UltraWinEditors.UltraComboEditor).Text = .FontName
+      fMain.cboFontName.Text = .FontName
       ' The size shown is rounded. For example, 11.5 shows as 12 and 10.5 shows as 10.
       fMain.cboFontSize.Text = CStr(Math.Round(.FontSize))
 
@@ -2616,12 +2595,10 @@ Public Class Template
   ''' is closed.
   ''' </summary>
   Private Sub CheckForOpenObjects(ByVal bIsMultiKeyEnter As Boolean)
-    Dim objCur As ObjHandle
 
     With Me.Label
       .Current = ObjHandle.mdBackground
       .ObjMove(ObjMove.mdLast)
-      objCur = .Current
 
       Do Until .Current < ObjHandle.mdFirst
         If .ObjType = ObjectTypes.mdText Then
@@ -2633,7 +2610,6 @@ Public Class Template
             End If
           End If
         End If
-        objCur = .Current
         .ObjMove(ObjMove.mdPrevious)
       Loop
 
