@@ -48,8 +48,8 @@ Public Class ToolPicker
             ' ToolSelected is raised before curToolSelected is updated, so a handler that reads
             ' CurrentToolSelected still sees the previous tool. If a handler throws, the exception
             ' is swallowed and the current tool stays unchanged.
-            RaiseEvent ToolSelected(btn.Name.ToString)
-            Me.curToolSelected = btn.Name.ToString
+            RaiseEvent ToolSelected(btn.Name)
+            Me.curToolSelected = btn.Name
         Catch ex As Exception
 
         End Try

@@ -87,13 +87,13 @@ Public Class fPrint
         Dim NumDown As Integer
         Try
 
-            Dim daLabel As fLabel
+            Dim fLab As fLabel
             Dim TheTemplate As FileClasses.Files.Templates
 
             ' A missing active child makes the next line throw, and the outer handler shows the
             ' message.
-            daLabel = CType(Labeler.MainForm.ActiveMdiChild, fLabel)
-            TheTemplate = daLabel.MyTemplate
+            fLab = CType(Labeler.MainForm.ActiveMdiChild, fLabel)
+            TheTemplate = fLab.MyTemplate
 
             gr = Me.pnlPic.CreateGraphics
             Try
@@ -124,7 +124,7 @@ Public Class fPrint
         End Try
     End Sub
 
-    Public Sub PaintPicPreview(ByVal gr As Graphics, ByVal pic As Image, ByVal picBox As Panel, ByVal sWD As Single, ByVal sHT As Single, ByVal sTP As Single, ByVal sLT As Single, ByVal sHM As Single, ByVal sVM As Single, ByVal sNumAcross As Integer, ByVal sNumDown As Integer, ByVal sTem As FileClasses.Files.Templates)
+    Public Sub PaintPicPreview(ByVal gr As Graphics, ByVal pic As Image, ByVal picBox As Panel, ByVal sWD As Single, ByVal sHT As Single, ByVal sTP As Single, ByVal sLT As Single, ByVal sHM As Single, ByVal sVM As Single, ByVal sNumAcross As Integer, ByVal sNumDown As Integer, ByVal oTem As FileClasses.Files.Templates)
         Dim intCtrX As Integer 'width loop counter
         Dim intCtrY As Integer 'length loop counter
         Dim LabelToPrint As LabelsToPrint

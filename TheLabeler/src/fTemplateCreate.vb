@@ -201,79 +201,79 @@ Public Class fTemplateCreate
     Public Sub PaintPicPreview(ByVal gr As Graphics, ByVal pic As Image, ByVal sWD As Single, ByVal sHT As Single, ByVal sTP As Single, ByVal sLT As Single, ByVal sHM As Single, ByVal sVM As Single, ByVal sNumAcross As Integer, ByVal sNumDown As Integer)
 
         'declare and initialize variables
-        Dim aB As Integer
-        Dim ab2 As Integer
+        Dim nCol As Integer
+        Dim nRow As Integer
         Dim rcLBounds As System.Drawing.Rectangle
-        Dim dHP As Single
-        Dim dVP As Single
+        Dim sHP As Single
+        Dim sVP As Single
 
         rcLBounds.Width = CType(sWD, Integer)
         rcLBounds.Height = CType(sHT, Integer)
 
         ' The outer loop walks the columns. Each column draws its top label here, then sNumDown -
         ' 1 labels beneath it.
-        For aB = 0 To sNumAcross - 1
-            If aB = 0 Then ' first label on page
+        For nCol = 0 To sNumAcross - 1
+            If nCol = 0 Then ' first label on page
                 'Set position variables for labels
-                dHP = sLT
-                dVP = sTP
+                sHP = sLT
+                sVP = sTP
             Else ' all other labels
                 ' Each column steps right by the label width plus sVM. With the defaults at 96 dpi
                 ' the columns start at x = 18 and 18 + 84 + 0 = 102.
-                dHP = dHP + sWD + sVM
-                dVP = sTP
+                sHP = sHP + sWD + sVM
+                sVP = sTP
             End If
             'draw label at position
             If pic IsNot Nothing Then
-                gr.DrawImage(pic, dHP, dVP, sWD, sHT)
+                gr.DrawImage(pic, sHP, sVP, sWD, sHT)
             Else
                 ' A Pen is created and disposed for each label; DrawRoundedRectangle draws with
                 ' the shared Pens.Black instead.
                 Dim myPen As New Pen(Color.Black)
                 If cboShape.SelectedIndex = 0 Then
-                    rcLBounds.X = CType(dHP, Integer)
-                    rcLBounds.Y = CType(dVP, Integer)
-                    gr.DrawRectangle(myPen, dHP, dVP, sWD, sHT)
+                    rcLBounds.X = CType(sHP, Integer)
+                    rcLBounds.Y = CType(sVP, Integer)
+                    gr.DrawRectangle(myPen, sHP, sVP, sWD, sHT)
                 ElseIf cboShape.SelectedIndex = 1 Then
                     ' The nedRoundedCorners value is passed unscaled, as a corner diameter in
                     ' preview pixels.
-                    DrawRoundedRectangle(gr, CType(dHP, Integer), CType(dVP, Integer), CType(sWD, Integer), CType(sHT, Integer), CType(nedRoundedCorners.Value, Integer))
+                    DrawRoundedRectangle(gr, CType(sHP, Integer), CType(sVP, Integer), CType(sWD, Integer), CType(sHT, Integer), CType(nedRoundedCorners.Value, Integer))
                 ElseIf cboShape.SelectedIndex = 2 Then
                     rcLBounds.Width = CType(sWD, Integer)
                     rcLBounds.Height = CType(sHT, Integer)
-                    rcLBounds.X = CType(dHP, Integer)
-                    rcLBounds.Y = CType(dVP, Integer)
+                    rcLBounds.X = CType(sHP, Integer)
+                    rcLBounds.Y = CType(sVP, Integer)
                     gr.DrawEllipse(myPen, rcLBounds)
                 End If
                 myPen.Dispose()
 
             End If
             ' draw additional labels below first one
-            For ab2 = 1 To sNumDown - 1
+            For nRow = 1 To sNumDown - 1
                 ' Rows step down by the label height plus sHM. With the defaults the rows start at
                 ' y = 12, 60, 108, 156 and 204.
-                dVP = dVP + sHT + sHM ' Set new vertical position
+                sVP = sVP + sHT + sHM ' Set new vertical position
                 If pic IsNot Nothing Then
-                    gr.DrawImage(pic, dHP, dVP, sWD, sHT)
+                    gr.DrawImage(pic, sHP, sVP, sWD, sHT)
                 Else
                     Dim myPen As New Pen(Color.Black)
                     If cboShape.SelectedIndex = 0 Then
-                        rcLBounds.X = CType(dHP, Integer)
-                        rcLBounds.Y = CType(dVP, Integer)
-                        gr.DrawRectangle(myPen, dHP, dVP, sWD, sHT)
+                        rcLBounds.X = CType(sHP, Integer)
+                        rcLBounds.Y = CType(sVP, Integer)
+                        gr.DrawRectangle(myPen, sHP, sVP, sWD, sHT)
                     ElseIf cboShape.SelectedIndex = 1 Then
-                        DrawRoundedRectangle(gr, CType(dHP, Integer), CType(dVP, Integer), CType(sWD, Integer), CType(sHT, Integer), CType(nedRoundedCorners.Value, Integer))
+                        DrawRoundedRectangle(gr, CType(sHP, Integer), CType(sVP, Integer), CType(sWD, Integer), CType(sHT, Integer), CType(nedRoundedCorners.Value, Integer))
                     ElseIf cboShape.SelectedIndex = 2 Then
                         rcLBounds.Width = CType(sWD, Integer)
                         rcLBounds.Height = CType(sHT, Integer)
-                        rcLBounds.X = CType(dHP, Integer)
-                        rcLBounds.Y = CType(dVP, Integer)
+                        rcLBounds.X = CType(sHP, Integer)
+                        rcLBounds.Y = CType(sVP, Integer)
                         gr.DrawEllipse(myPen, rcLBounds)
                     End If
                     myPen.Dispose()
                 End If
-            Next ab2
-        Next aB
+            Next nRow
+        Next nCol
 
     End Sub
 
@@ -293,13 +293,13 @@ Public Class fTemplateCreate
         tTemplate.LeftMargin = CType(nedMarginsHor.Text, Single)
         tTemplate.HorLabelJoinMargin = CType(nedSpacingHor.Text, Single)
         tTemplate.VerLabelJoinMargin = CType(nedSpacingVer.Text, Single)
-        tTemplate.TopLabelMargin = CType(0, Single)
-        tTemplate.LeftLabelMargin = CType(0, Single)
-        tTemplate.RightLabelMargin = CType(0, Single)
-        tTemplate.BottomLabelMargin = CType(0, Single)
+        tTemplate.TopLabelMargin = 0
+        tTemplate.LeftLabelMargin = 0
+        tTemplate.RightLabelMargin = 0
+        tTemplate.BottomLabelMargin = 0
         tTemplate.NumLabelsAcross = CType(nedNumLabelsHor.Text, Single)
         tTemplate.NumLabelsDown = CType(nedNumLabelsVer.Text, Single)
-        tTemplate.Orientation = CType(0, Integer)
+        tTemplate.Orientation = 0
         tTemplate.Shape = cboShape.SelectedIndex
         tTemplate.RoundCorners = CType(nedRoundedCorners.Value, Single)
         ' The page is fixed at letter size, the same 8.5 by 11 inches the preview and overflow
@@ -465,7 +465,7 @@ Public Class fTemplateCreate
         nedNumLabelsHor.Text = CType(CType(nedNumLabelsHor.Text, Double) - 1, String)
         ' The count never goes below 1.
         If CType(nedNumLabelsHor.Text, Double) <= 1 Then
-            nedNumLabelsHor.Text = CType(1, Integer)
+            nedNumLabelsHor.Text = CType(1, String)
         End If
         CalcOverFlow()
         Me.pnlPic.Invalidate()
@@ -480,7 +480,7 @@ Public Class fTemplateCreate
     Private Sub UltraButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltraButton3.Click
         nedNumLabelsVer.Text = CType(CType(nedNumLabelsVer.Text, Double) - 1, String)
         If CType(nedNumLabelsVer.Text, Double) <= 1 Then
-            nedNumLabelsVer.Text = CType(1, Integer)
+            nedNumLabelsVer.Text = CType(1, String)
         End If
         CalcOverFlow()
         Me.pnlPic.Invalidate()
@@ -496,7 +496,7 @@ Public Class fTemplateCreate
         nedMarginsHor.Text = CType(CType(nedMarginsHor.Text, Double) - 0.25, String)
         ' Margins, sizes and spacing are clamped at 0.
         If CType(nedMarginsHor.Text, Double) <= 0 Then
-            nedMarginsHor.Text = CType(0, Integer)
+            nedMarginsHor.Text = CType(0, String)
         End If
         CalcOverFlow()
         Me.pnlPic.Invalidate()
@@ -511,7 +511,7 @@ Public Class fTemplateCreate
     Private Sub UltraButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltraButton7.Click
         nedMarginsVer.Text = CType(CType(nedMarginsVer.Text, Double) - 0.25, String)
         If CType(nedMarginsVer.Text, Double) <= 0 Then
-            nedMarginsVer.Text = CType(0, Integer)
+            nedMarginsVer.Text = CType(0, String)
         End If
         CalcOverFlow()
         Me.pnlPic.Invalidate()
@@ -526,7 +526,7 @@ Public Class fTemplateCreate
     Private Sub UltraButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltraButton9.Click
         nedSizeHor.Text = CType(CType(nedSizeHor.Text, Double) - 0.25, String)
         If CType(nedSizeHor.Text, Double) <= 0 Then
-            nedSizeHor.Text = CType(0, Integer)
+            nedSizeHor.Text = CType(0, String)
         End If
         CalcOverFlow()
         Me.pnlPic.Invalidate()
@@ -541,7 +541,7 @@ Public Class fTemplateCreate
     Private Sub UltraButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltraButton11.Click
         nedSizeVer.Text = CType(CType(nedSizeVer.Text, Double) - 0.25, String)
         If CType(nedSizeVer.Text, Double) <= 0 Then
-            nedSizeVer.Text = CType(0, Integer)
+            nedSizeVer.Text = CType(0, String)
         End If
         CalcOverFlow()
         Me.pnlPic.Invalidate()
@@ -556,7 +556,7 @@ Public Class fTemplateCreate
     Private Sub UltraButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltraButton13.Click
         nedSpacingHor.Text = CType(CType(nedSpacingHor.Text, Double) - 0.25, String)
         If CType(nedSpacingHor.Text, Double) <= 0 Then
-            nedSpacingHor.Text = CType(0, Integer)
+            nedSpacingHor.Text = CType(0, String)
         End If
         CalcOverFlow()
         Me.pnlPic.Invalidate()
@@ -572,7 +572,7 @@ Public Class fTemplateCreate
     Private Sub UltraButton15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltraButton15.Click
         nedSpacingVer.Text = CType(CType(nedSpacingVer.Text, Double) - 0.25, String)
         If CType(nedSpacingVer.Text, Double) <= 0 Then
-            nedSpacingVer.Text = CType(0, Integer)
+            nedSpacingVer.Text = CType(0, String)
         End If
         CalcOverFlow()
         Me.pnlPic.Invalidate()

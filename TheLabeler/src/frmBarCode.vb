@@ -195,7 +195,7 @@ Public Class frmBarCode
         _barType = cboBarType.SelectedIndex
     End Sub
 
-    Private Sub UltraNumericEditor1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nedWidth.ValueChanged
+    Private Sub nedWidth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nedWidth.ValueChanged
         axBarcode.Width = CInt(nedWidth.Value)
     End Sub
 
@@ -334,7 +334,7 @@ Public Class frmBarCode
         bGetValues = True
         ' Saves at the preview's current pixel size to a relative file name, so the image lands in
         ' the process's current directory.
-        axBarcode.SaveToImageFile(axBarcode.Width, axBarcode.Height, "barcode.jpg", 0, CType(0, QuabeVex.ENDIMENSIONS))
+        axBarcode.SaveToImageFile(axBarcode.Width, axBarcode.Height, "barcode.jpg", 0, QuabeVex.ENDIMENSIONS.dmMils)
         Close()
 
     End Sub
