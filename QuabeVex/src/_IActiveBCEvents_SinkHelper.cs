@@ -49,37 +49,37 @@ namespace QuabeVex {
         /// The three arguments are passed to the handler unchanged and in the same order. This
         /// class does not interpret them.
         /// </summary>
-        public void RButtonUp(int a, int b, int c) {
+        public void RButtonUp(int nFlags, int x, int y) {
             if ((this.m_RButtonUpDelegate != null)) {
-                this.m_RButtonUpDelegate(a, b, c);
+                this.m_RButtonUpDelegate(nFlags, x, y);
                 return;
             }
         }
 
-        public void RButtonDown(int a, int b, int c) {
+        public void RButtonDown(int nFlags, int x, int y) {
             if ((this.m_RButtonDownDelegate != null)) {
-                this.m_RButtonDownDelegate(a, b, c);
+                this.m_RButtonDownDelegate(nFlags, x, y);
                 return;
             }
         }
 
-        public void RButtonDblClk(int a, int b, int c) {
+        public void RButtonDblClk(int nFlags, int x, int y) {
             if ((this.m_RButtonDblClkDelegate != null)) {
-                this.m_RButtonDblClkDelegate(a, b, c);
+                this.m_RButtonDblClkDelegate(nFlags, x, y);
                 return;
             }
         }
 
-        public void LButtonDblClk(int a, int b, int c) {
+        public void LButtonDblClk(int nFlags, int x, int y) {
             if ((this.m_LButtonDblClkDelegate != null)) {
-                this.m_LButtonDblClkDelegate(a, b, c);
+                this.m_LButtonDblClkDelegate(nFlags, x, y);
                 return;
             }
         }
 
-        public void MouseMove(int a, int b, int c) {
+        public void MouseMove(int nFlags, int x, int y) {
             if ((this.m_MouseMoveDelegate != null)) {
-                this.m_MouseMoveDelegate(a, b, c);
+                this.m_MouseMoveDelegate(nFlags, x, y);
                 return;
             }
         }
@@ -98,16 +98,16 @@ namespace QuabeVex {
             }
         }
 
-        public void LButtonUp(int a, int b, int c) {
+        public void LButtonUp(int nFlags, int x, int y) {
             if ((this.m_LButtonUpDelegate != null)) {
-                this.m_LButtonUpDelegate(a, b, c);
+                this.m_LButtonUpDelegate(nFlags, x, y);
                 return;
             }
         }
 
-        public void LButtonDown(int a, int b, int c) {
+        public void LButtonDown(int nFlags, int x, int y) {
             if ((this.m_LButtonDownDelegate != null)) {
-                this.m_LButtonDownDelegate(a, b, c);
+                this.m_LButtonDownDelegate(nFlags, x, y);
                 return;
             }
         }

@@ -197,15 +197,15 @@ namespace QuabeVexActiveBC
                     WideNarrow(m, 6, 5, false);
                     return m.ToArray();
                 case BarcodeType.Codabar:
-                    string a = "A", e = "A";
+                    string start = "A", stop = "A";
                     if (s.Length > 1 && "ABCD".IndexOf(s[0]) >= 0 && "ABCD".IndexOf(s[s.Length - 1]) >= 0)
                     {
-                        a = s.Substring(0, 1); e = s.Substring(s.Length - 1); s = s.Substring(1, s.Length - 2);
+                        start = s.Substring(0, 1); stop = s.Substring(s.Length - 1); s = s.Substring(1, s.Length - 2);
                     }
                     Need(s.Length > 0 && s.All(c => CB.IndexOf(c) >= 0 && CB.IndexOf(c) < 16));
-                    if (calcCheck) chk = CB[(16 - (a + s + e).Sum(c => CB.IndexOf(c)) % 16) % 16].ToString();
-                    hr = (showStSt ? a : "") + s + (showCheck ? chk : "") + (showStSt ? e : "");
-                    return Bytes(new CodaBarWriter().encode(a + s + chk + e));
+                    if (calcCheck) chk = CB[(16 - (start + s + stop).Sum(c => CB.IndexOf(c)) % 16) % 16].ToString();
+                    hr = (showStSt ? start : "") + s + (showCheck ? chk : "") + (showStSt ? stop : "");
+                    return Bytes(new CodaBarWriter().encode(start + s + chk + stop));
                 case BarcodeType.Code128:
                     Need(s.Length > 0);
                     hr = Shown(s);
