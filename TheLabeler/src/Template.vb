@@ -1708,8 +1708,8 @@ Public Class Template
     Dim nPrintIndex As Integer = 1
     Dim nAcross As Integer
     Dim nDown As Integer
-    Dim leftEdge As Single
-    Dim topEdge As Single
+    Dim leftAdj As Single
+    Dim topAdj As Single
     Dim labelHeight As Integer
     Dim labelWidth As Integer
     Dim labelPos As Rectangle
@@ -1719,8 +1719,8 @@ Public Class Template
 
     Dim lblPrint As LabelsToPrint
 
-    leftEdge = fLab.sLeftAdj
-    topEdge = fLab.sTopAdj
+    leftAdj = fLab.sLeftAdj
+    topAdj = fLab.sTopAdj
 
     ' nCnt is a field, so counter numbering carries over from one page to the next and restarts
     ' only on page 1.
@@ -1737,8 +1737,8 @@ Public Class Template
       nDown = myTemplate.NumLabelsDown
       ' Margins and sizes are multiplied by 100 to turn them into hundredths of an inch. For
       ' example, a LeftMargin of 0.5 with no adjustment gives 50.
-      intX = (myTemplate.LeftMargin + leftEdge) * 100
-      intY = (myTemplate.TopMargin + topEdge) * 100
+      intX = (myTemplate.LeftMargin + leftAdj) * 100
+      intY = (myTemplate.TopMargin + topAdj) * 100
       labelWidth = myTemplate.TempWidth * 100
       labelHeight = myTemplate.TempHeight * 100
 
@@ -1749,8 +1749,8 @@ Public Class Template
 
       nAcross = myTemplate.NumLabelsDown
       nDown = myTemplate.NumLabelsAcross
-      intX = (myTemplate.TopMargin + topEdge) * 100
-      intY = (myTemplate.LeftMargin + leftEdge) * 100
+      intX = (myTemplate.TopMargin + topAdj) * 100
+      intY = (myTemplate.LeftMargin + leftAdj) * 100
       labelWidth = myTemplate.TempHeight * 100
       labelHeight = myTemplate.TempWidth * 100
 
@@ -1855,8 +1855,8 @@ Public Class Template
     Dim nPrintIndex As Integer = 1
     Dim nAcross As Integer
     Dim nDown As Integer
-    Dim leftEdge As Single
-    Dim topEdge As Single
+    Dim leftAdj As Single
+    Dim topAdj As Single
     Dim labelHeight As Integer
     Dim labelWidth As Integer
     Dim labelPos As Rectangle
@@ -1871,15 +1871,15 @@ Public Class Template
       bReset = True
     End If
 
-    leftEdge = fLab.sLeftAdj
-    topEdge = fLab.sTopAdj
+    leftAdj = fLab.sLeftAdj
+    topAdj = fLab.sTopAdj
 
     If fLab.nTemplateOrientation = 0 Then
 
       nAcross = myTemplate.NumLabelsAcross
       nDown = myTemplate.NumLabelsDown
-      intX = (myTemplate.LeftMargin + leftEdge) * 100
-      intY = (myTemplate.TopMargin + topEdge) * 100
+      intX = (myTemplate.LeftMargin + leftAdj) * 100
+      intY = (myTemplate.TopMargin + topAdj) * 100
       labelWidth = myTemplate.TempWidth * 100
       labelHeight = myTemplate.TempHeight * 100
 
@@ -1889,8 +1889,8 @@ Public Class Template
 
       nAcross = myTemplate.NumLabelsDown
       nDown = myTemplate.NumLabelsAcross
-      intX = (myTemplate.TopMargin + topEdge) * 100
-      intY = (myTemplate.LeftMargin + leftEdge) * 100
+      intX = (myTemplate.TopMargin + topAdj) * 100
+      intY = (myTemplate.LeftMargin + leftAdj) * 100
       labelWidth = myTemplate.TempHeight * 100
       labelHeight = myTemplate.TempWidth * 100
 
