@@ -2567,7 +2567,14 @@ Public Class Template
   ''' </summary>
   Public Function GetClipboardText() As String
 
-    Dim iData As IDataObject = Clipboard.GetDataObject()
+    Dim iData As IDataObject
+    Try
+      iData = Clipboard.GetDataObject()
+    Catch vEx As Exception
+      ' Mono throws while it reads a picture that another program holds on the clipboard.
+      Return Nothing
+    End Try
+    If iData Is Nothing Then Return Nothing
 
     With iData
       If .GetDataPresent(DataFormats.Text) Then

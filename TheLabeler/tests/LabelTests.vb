@@ -169,6 +169,15 @@ Public Class LabelTests
         AddText(canvas, "Say ")
         PressKey(canvas, Keys.V Or Keys.Control)
         Assert.Equal("Say hi", canvas.Text)
+        ' With no program holding the clipboard, and again with a picture on it, Ctrl+V adds nothing.
+        Process.Start("pkill", "-x xclip").WaitForExit()
+        PressKey(canvas, Keys.V Or Keys.Control)
+        Assert.Equal("Say hi", canvas.Text)
+        Dim png As String = Path.Combine(Path.GetTempPath(), "clip.png")
+        Call New Bitmap(4, 4).Save(png, Imaging.ImageFormat.Png)
+        Process.Start("xclip", "-selection clipboard -t image/png -i " & png).WaitForExit()
+        PressKey(canvas, Keys.V Or Keys.Control)
+        Assert.Equal("Say hi", canvas.Text)
     End Sub
 
     <Fact>
