@@ -158,12 +158,16 @@ Public Class fMain
         ProcessTool(sKey)
     End Sub
 
+    ''' <summary>
+    ''' A name or size that the user picks or types applies to the selected text; Template's own fill,
+    ''' which shows the selected text's font while the label has the focus, is left alone.
+    ''' </summary>
     Private Sub cboFontName_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboFontName.ValueChanged
-        If ActiveLabel() IsNot Nothing Then ActiveLabel().Template1.ProcessNewFontName(cboFontName.Text)
+        If cboFontName.ContainsFocus AndAlso ActiveLabel() IsNot Nothing Then ActiveLabel().Template1.ProcessNewFontName(cboFontName.Text)
     End Sub
 
     Private Sub cboFontSize_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboFontSize.ValueChanged
-        If ActiveLabel() IsNot Nothing Then ActiveLabel().Template1.ProcessNewFontSize(cboFontSize.Text)
+        If cboFontSize.ContainsFocus AndAlso ActiveLabel() IsNot Nothing Then ActiveLabel().Template1.ProcessNewFontSize(cboFontSize.Text)
     End Sub
 
     ''' <summary>

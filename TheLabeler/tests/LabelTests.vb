@@ -133,8 +133,8 @@ Public Class LabelTests
         Check("Bold", True)
         Run("AlignCentre")
         Run("AlignBottom")
-        f.cboFontSize.Text = "20"
-        f.cboFontName.Text = "Courier New"
+        TypeOver(f.cboFontSize, "20")
+        TypeOver(f.cboFontName, "Courier New")
         Assert.True(canvas.FontBold)
         Assert.Equal(TextHAlign.mdAlignCentre, canvas.TextHAlign)
         Assert.Equal(TextVAlign.mdAlignBottom, canvas.TextVAlign)
@@ -152,6 +152,14 @@ Public Class LabelTests
         AddText(canvas, "Hello")
         TypeOver(f.cboFontSize, "20")
         Assert.Equal(20.0!, canvas.FontSize)
+        ' Selected again, a text at 10.5 keeps its size; the toolbar shows it rounded.
+        TypeOver(f.cboFontSize, "10.5")
+        Mouse(canvas, "OnMouseDown", canvas.Width - 5, canvas.Height - 5)
+        Mouse(canvas, "OnMouseUp", canvas.Width - 5, canvas.Height - 5)
+        Mouse(canvas, "OnMouseDown", 230, 185)
+        Mouse(canvas, "OnMouseUp", 230, 185)
+        Assert.Equal("10", f.cboFontSize.Text)
+        Assert.Equal(10.5!, canvas.FontSize)
     End Sub
 
     <Fact>

@@ -92,9 +92,10 @@ Public Module TestSupport
 
     ''' <summary>
     ''' Types over the text in a combo box's edit box (Mono keeps it in textbox_ctrl) as the keyboard
-    ''' does: a key press, then the character in place of the selection.
+    ''' does once the box has the focus: a key press, then the character in place of the selection.
     ''' </summary>
     Public Sub TypeOver(ByVal cbo As ComboBox, ByVal text As String)
+        cbo.Focus()
         Dim tb As TextBox = GetType(ComboBox).GetField("textbox_ctrl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(cbo)
         tb.SelectAll()
         For Each ch As Char In text
