@@ -77,17 +77,23 @@ Public Class Template
         Case "Polygon"
           .EditMode = EditMode.mdPolygon
 
+        ' Each insert returns early, so the object that it adds and selects stays current: the
+        ' toolbars and the next tool act on it, not on the template object.
         Case "Image"
           Me.ProcessAddImage()
+          Exit Sub
 
         Case "Barcode"
           Me.ProcessAddBarcode(True)
+          Exit Sub
 
         Case "Counter"
           Me.ProcessAddCounter(True)
+          Exit Sub
 
         Case "DateTime"
           Me.ProcessAddDate(True)
+          Exit Sub
 
         Case "Text", "MultiText", "BoxedText", "BoundedText"
           .EditMode = EditMode.mdText

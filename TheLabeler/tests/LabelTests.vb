@@ -389,6 +389,13 @@ Public Class LabelTests
         Run("DatePropsRC")
         Assert.Equal("yyyy-MM-dd", oldFormat)
         Assert.Equal(Date.Now.ToString("dd/MM/yyyy"), canvas.Text)
+        ' A counter and then a date inserted straight after it: Delete takes the date alone.
+        WhenShown(Of fCounter)(Sub(dlg) dlg.btnInsert.PerformClick())
+        Run("Counter")
+        WhenShown(Of fDate)(Sub(dlg) dlg.btnInsert.PerformClick())
+        Run("DateTime")
+        Run("Delete")
+        Assert.Equal(3, canvas.ObjCount(ObjHandle.mdBackground))
     End Sub
 
     <Fact>
